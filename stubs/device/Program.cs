@@ -1,0 +1,37 @@
+// Device stand-in's start: options, the ports it prints, and the commands it takes on its standard input.
+//   options:  --udp N (UDP search port, default 9801)  --io N (I/O module, default 9100)
+//             --buffer N (buffer device, default 9200)  --http N (sensor monitor, default 8080)
+//             a port of 0 takes a free one.
+//   commands: one a line on standard input, passed to every device (see each device's file).
+using System;
+using System.Collections.Generic;
+
+namespace DeviceStandIn
+{
+    public static class Program
+    {
+        public static Devices Start(params string[] args)
+        {
+            var options = new Dictionary<string, string> { { "--udp", "9801" }, { "--io", "9100" }, { "--buffer", "9200" }, { "--http", "8080" } };
+            for (int i = 0; i + 1 < args.Length; i += 2) options[args[i]] = args[i + 1];
+            var devices = new Devices(int.Parse(options["--udp"]),
+                new IoModule { Port = int.Parse(options["--io"]) },
+                new BufferDevice { Port = int.Parse(options["--buffer"]) },
+                new SensorMonitor { Port = int.Parse(options["--http"]) });
+            devices.Start();
+            return devices;
+        }
+
+        public static void Main(string[] args)
+        {
+            Devices devices = Start(args);
+            Console.WriteLine("UDP search port " + devices.UdpPort);
+            foreach (Device device in devices.All)
+                Console.WriteLine(device.Name + " (" + device.MAC + ") on TCP port " + device.Port);
+            string line;
+            while ((line = Console.ReadLine()) != null)
+                Console.WriteLine(devices.Command(line));
+            System.Threading.Thread.Sleep(System.Threading.Timeout.Infinite);
+        }
+    }
+}
