@@ -18,8 +18,9 @@ Public MustInherit Class FormTest
 
     ' Starts the device stand-in on free ports and points the search at it
     Protected Sub StartDevices(ParamArray options As String())
-        Devices = Program.Start({"--udp", "0", "--io", "0", "--buffer", "0", "--http", "0"}.Concat(options).ToArray())
+        Devices = Program.Start({"--udp", "0", "--io", "0", "--setup", "0", "--buffer", "0", "--http", "0"}.Concat(options).ToArray())
         Environment.SetEnvironmentVariable("UDPS_PORT", CStr(Devices.UdpPort))
+        Environment.SetEnvironmentVariable("TCPS_PORT", CStr(Device(Of IoModule)().SetupPort))
     End Sub
 
     Protected Function Device(Of T As Device)() As T

@@ -77,77 +77,6 @@ namespace IoNvtAx
 		IONVT_EVENT_INPUT_CHANGE = 4
 	}
 
-	// IoNvtClass
-	[ComImport, TypeLibType((short)2), Guid("15F01133-54ED-4AE3-BEA7-B882E1A6CC26"), ClassInterface((short)0), ComSourceInterfaces("IoNvtAx.IIoNvtEvents\0\0")]
-	public class IoNvtClass : IIoNvt, IoNvt, IIoNvtEvents_Event
-	{
-		/// <summary>
-		/// The DispIds skip numbers 2, 6, 8 and 18; each one must match the COM type library, not
-		/// its position in this list.
-		/// </summary>
-		[DispId(3), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Open();
-		[DispId(4), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Close();
-		[DispId(9), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int SetOutputs([In] int Value, [In] int Timeout);
-		/// <summary>
-		/// Value and the int result are passed as ints to match the COM signature, and Timeout goes
-		/// to the component without any checking here.
-		/// </summary>
-		[DispId(10), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int SetOutputPin([In] int PinNum, [In] int Value, [In] int Timeout);
-		[DispId(11), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetInputs([In] int Timeout);
-		[DispId(12), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetOutputs([In] int Timeout);
-		/// <summary>
-		/// The B variants take the same parameters as the calls above; GetInputsB and GetOutputsB
-		/// also return the pin state through the out Value parameter.
-		/// </summary>
-		[DispId(13), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int SetOutputsB([In] int Value, [In] int Timeout);
-		[DispId(14), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int SetOutputPinB([In] int PinNum, [In] int Value, [In] int Timeout);
-		[DispId(15), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetInputsB(out int Value, [In] int Timeout);
-		[DispId(16), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetOutputsB(out int Value, [In] int Timeout);
-		/// <summary>
-		/// AGlobal is passed as an int where a flag might be expected, because COM carries it that
-		/// way; every other parameter is an out value set by the call.
-		/// </summary>
-		[DispId(1), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void GetLastError(out int ASdkCode, out int ASysCode, [MarshalAs(UnmanagedType.BStr)] out string ASdkDesc, [MarshalAs(UnmanagedType.BStr)] out string ASysDesc, [In] int AGlobal);
-		[DispId(5), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern IoNvtStatusT GetStatus();
-		/// <summary>
-		/// Read returns its data through a VARIANT out parameter, so AData arrives as object and
-		/// must be cast to the array type the component hands back.
-		/// </summary>
-		[DispId(7), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Read([MarshalAs(UnmanagedType.Struct)] out object AData, [In] int ASize);
-		/// <summary>
-		/// AData goes by ref as a VARIANT, so a managed array must be boxed in an object variable
-		/// before the call.
-		/// </summary>
-		[DispId(17), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int WriteArray([In, MarshalAs(UnmanagedType.Struct)] ref object AData);
-		[DispId(19), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetSerial([In] int ATimeout);
-		[DispId(20), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int SetSerial([In] ref IoNvtSerialT ASerial, [In] int ATimeout);
-		/// <summary>
-		/// ReadArray returns its data as a VARIANT rather than through an out parameter, with ASize
-		/// as the requested length.
-		/// </summary>
-		[DispId(21), MethodImpl(MethodImplOptions.InternalCall)]
-		[return: MarshalAs(UnmanagedType.Struct)]
-		public virtual extern object ReadArray([In] int ASize);
-		[DispId(22), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int WriteStr([In, MarshalAs(UnmanagedType.BStr)] string AData);
-	}
-
 	// IoNvtDatasizeT
 	[Guid("AF7842DE-F68F-4E29-917E-8791FBD4FE78")]
 	public enum IoNvtDatasizeT
@@ -247,45 +176,6 @@ namespace IoNvtAx
 		IONVT_STOPBITS_ONEHALF = 2
 	}
 
-	// PsDowlClass
-	[ComImport, Guid("552189E2-EB00-4FDF-93B9-4926CCD8DEFD"), ClassInterface((short)0), ComSourceInterfaces("IoNvtAx.IPsDowlEvents\0\0"), TypeLibType((short)2)]
-	public class PsDowlClass : IPsDowl, PsDowl, IPsDowlEvents_Event
-	{
-		/// <summary>
-		/// PsDowlClass has no Open; its DispIds begin at 7, with Listen and CloseClient covering
-		/// the listening side that the other classes lack.
-		/// </summary>
-		[DispId(8), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Close();
-		[DispId(9), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int CloseClient();
-		[DispId(10), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Listen();
-		[DispId(11), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Get();
-		[DispId(12), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetAll();
-		[DispId(13), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Delete();
-		/// <summary>
-		/// Unlike the other GetLastError methods these parameters are in/out refs, so each variable
-		/// must be set before the call, even when only its result is used.
-		/// </summary>
-		[DispId(14), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void GetLastError([In, Out] ref int ASdkCode, [In, Out] ref int ASysCode, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string ASdkDesc, [In, Out, MarshalAs(UnmanagedType.BStr)] ref string ASysDesc, [In] int AGlobal);
-		[DispId(16), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Read([MarshalAs(UnmanagedType.Struct)] out object AData, [In] int ASize);
-		[DispId(17), MethodImpl(MethodImplOptions.InternalCall)]
-		[return: MarshalAs(UnmanagedType.Struct)]
-		public virtual extern object ReadArray([In] int ASize);
-		/// <summary>
-		/// GetStatus has DispId 7, below Close at 8, so the DispIds here do not follow declaration
-		/// order and must be kept as they are.
-		/// </summary>
-		[DispId(7), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern PsDowlStatusT GetStatus();
-	}
-
 	// PsDowlErrorT
 	[Guid("B10EE36F-F02A-41FB-A4AD-144ED6A4A12D")]
 	public enum PsDowlErrorT
@@ -319,46 +209,6 @@ namespace IoNvtAx
 		PSDOWL_STATUS_DELETE = 4,
 		PSDOWL_STATUS_TRYING_LISTEN = 5,
 		PSDOWL_STATUS_LISTEN = 6
-	}
-
-	// TcpsClass
-	[ComImport, Guid("CF2CDA42-1644-4F8C-924B-871514A8006B"), ClassInterface((short)0), TypeLibType((short)2), ComSourceInterfaces("IoNvtAx.ITcpsEvents\0\0")]
-	public class TcpsClass : ITcps, Tcps, ITcpsEvents_Event
-	{
-		/// <summary>
-		/// Every method returns the COM component's int result as it stands; on failure,
-		/// GetLastError gives the detailed SDK and system codes and texts.
-		/// </summary>
-		[DispId(2), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Open();
-		[DispId(6), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Close();
-		[DispId(7), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern TcpsStatusT GetStatus();
-		[DispId(8), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void GetLastError(out int ASdkCode, out int ASysCode, [MarshalAs(UnmanagedType.BStr)] out string ASdkDesc, [MarshalAs(UnmanagedType.BStr)] out string ASysDesc, [In] int AGlobal);
-		/// <summary>
-		/// All three strings and the config struct are out parameters, so nothing passed in is
-		/// read; they are filled only from the component's answer.
-		/// </summary>
-		[DispId(9), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int GetConfig([MarshalAs(UnmanagedType.BStr)] out string AMAC, [MarshalAs(UnmanagedType.BStr)] out string AIP, [MarshalAs(UnmanagedType.BStr)] out string ARemoteIP, out TcpsConfigT AConfig);
-		[DispId(10), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Read();
-		/// <summary>
-		/// AConfig is passed by ref only so COM can marshal the struct; AReset is an int flag
-		/// rather than a bool to match the COM signature.
-		/// </summary>
-		[DispId(11), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int Write([In, MarshalAs(UnmanagedType.BStr)] string AIP, [In, MarshalAs(UnmanagedType.BStr)] string ARemoteIP, [In] ref TcpsConfigT AConfig, [In] int AReset);
-		[DispId(12), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern int ResetDevice();
-		/// <summary>
-		/// ClrConfig takes the struct by ref so the component can write cleared values back into
-		/// the caller's copy.
-		/// </summary>
-		[DispId(13), MethodImpl(MethodImplOptions.InternalCall)]
-		public virtual extern void ClrConfig([In] ref TcpsConfigT AConfig);
 	}
 
 	// TcpsConfigT

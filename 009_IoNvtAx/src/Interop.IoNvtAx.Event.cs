@@ -1,69 +1,6 @@
 namespace IoNvtAx
 {
 	/// <summary>
-	/// delegate types for events
-	/// they have the same signatures as the event methods on IIoNvtEvents
-	/// for use with IIoNvtEvents_EventProvider::IIoNvtEvents_OnStatusEvent
-	/// </summary>
-	/// <param name="sender">The object that sent this event</param>
-	/// <param name="status"></param>
-	/// <param name="description"></param>
-	/// <param name="udterr"></param>
-	/// <param name="line"></param>
-	public delegate void IIoNvtEvents_OnStatusEventHandler(object sender, int status, string description, byte udterr, ref byte line);
-
-	
-	/// <summary>
-	/// delegate types for events
-	/// they have the same signatures as the event methods on IIoNvtEvents
-	/// for use with IIoNvtEvents_EventProvider::IIoNvtEvents_OnErrorEvent
-	/// </summary>
-	/// <param name="sender">The object that sent this event</param>
-	/// <param name="IErr"></param>
-	/// <param name="description"></param>
-	/// <param name="fatalErr"></param>
-	/// <param name="line"></param>
-	public delegate void IIoNvtEvents_OnErrorEventHandler(object sender, int IErr, string description, byte fatalErr, ref byte line);
-
-	
-	/// <summary>
-	/// delegate types for events
-	/// they have the same signatures as the event methods on IIoNvtEvents
-	/// for use with IIoNvtEvents_EventProvider::IIoNvtEvents_OnBinaryEventEvent
-	/// </summary>
-	/// <param name="sender">The object that sent this event</param>
-	/// <param name="idList"></param>
-	/// <param name="isValid"></param>
-	/// <param name="data"></param>
-	public delegate void IIoNvtEvents_OnBinaryEventEventHandler(object sender, short idList, byte isValid, byte data);
-
-	
-	/// <summary>
-	/// delegate types for events
-	/// they have the same signatures as the event methods on IIoNvtEvents
-	/// for use with IIoNvtEvents_EventProvider::IIoNvtEvents_OnReceiveEvent
-	/// </summary>
-	/// <param name="sender">The object that sent this event</param>
-	/// <param name="idList"></param>
-	/// <param name="isValid"></param>
-	/// <param name="data"></param>
-	/// <param name="ASCII"></param>
-	public delegate void IIoNvtEvents_OnReceiveEventHandler(object sender, short idList, byte isValid, byte data, ref byte ASCII);
-
-	
-	/// <summary>
-	/// delegate types for events
-	/// they have the same signatures as the event methods on IIoNvtEvents
-	/// for use with IIoNvtEvents_EventProvider::IIoNvtEvents_OnSerialEvent
-	/// </summary>
-	/// <param name="sender">The object that sent this event</param>
-	/// <param name="idList"></param>
-	/// <param name="isValid"></param>
-	/// <param name="data"></param>
-	public delegate void IIoNvtEvents_OnSerialEventHandler(object sender, short idList, byte isValid, byte data);
-	
-	
-	/// <summary>
 	/// interface for connection point subscription
 	/// </summary>
 	internal interface IIoNvtEvents_Event

@@ -133,7 +133,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -229,7 +230,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -319,7 +321,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -409,7 +412,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -499,7 +503,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;

@@ -131,7 +131,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -228,7 +229,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -318,7 +320,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -408,7 +411,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;
@@ -498,7 +502,8 @@ namespace IoNvtAx
                                 // we have just removed the last delegate - clean up!
 
                                 // release connection point so that we don't prevent object from going away
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
+                                if (System.Runtime.InteropServices.Marshal.IsComObject(m_ConnectionPoint))
+                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
 
                                 // null out both references per FXCop warning: attempt to prevent GC promotion
 							    m_ConnectionPoint = null;

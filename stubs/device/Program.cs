@@ -1,5 +1,6 @@
 // Device stand-in's start: options, the ports it prints, and the commands it takes on its standard input.
 //   options:  --udp N (UDP search port, default 9801)  --io N (I/O module, default 9100)
+//             --setup N (I/O module's TCP setup port, default 9999)
 //             --buffer N (buffer device, default 9200)  --http N (sensor monitor, default 8080)
 //             a port of 0 takes a free one.
 //   commands: one a line on standard input, passed to every device (see each device's file).
@@ -12,10 +13,10 @@ namespace DeviceStandIn
     {
         public static Devices Start(params string[] args)
         {
-            var options = new Dictionary<string, string> { { "--udp", "9801" }, { "--io", "9100" }, { "--buffer", "9200" }, { "--http", "8080" } };
+            var options = new Dictionary<string, string> { { "--udp", "9801" }, { "--io", "9100" }, { "--setup", "9999" }, { "--buffer", "9200" }, { "--http", "8080" } };
             for (int i = 0; i + 1 < args.Length; i += 2) options[args[i]] = args[i + 1];
             var devices = new Devices(int.Parse(options["--udp"]),
-                new IoModule { Port = int.Parse(options["--io"]) },
+                new IoModule { Port = int.Parse(options["--io"]), SetupPort = int.Parse(options["--setup"]) },
                 new BufferDevice { Port = int.Parse(options["--buffer"]) },
                 new SensorMonitor { Port = int.Parse(options["--http"]) });
             devices.Start();
@@ -28,6 +29,7 @@ namespace DeviceStandIn
             Console.WriteLine("UDP search port " + devices.UdpPort);
             foreach (Device device in devices.All)
                 Console.WriteLine(device.Name + " (" + device.MAC + ") on TCP port " + device.Port);
+            Console.WriteLine("TCP setup port " + ((IoModule)devices.All[0]).SetupPort);
             string line;
             while ((line = Console.ReadLine()) != null)
                 Console.WriteLine(devices.Command(line));
