@@ -45,7 +45,7 @@ Friend Class MainForm
 		End If
 	End Sub
 	
-	Private Sub UdpSetup_OnSearching()
+	Private Sub UdpSetup_OnSearching() Handles UdpSetup.OnSearching
 		ModulesListBox.Items.Clear()
 		IPEdit.Text = ""
 		PortEdit.Text = ""
@@ -55,7 +55,7 @@ Friend Class MainForm
 		StatusLabel.Text = "Searching..."
 	End Sub
 	
-	Private Sub UdpSetup_OnSearch()
+	Private Sub UdpSetup_OnSearch() Handles UdpSetup.OnSearch
 		Dim i As Short
 		For i = 0 To UdpSetup.GetCount - 1
 			If UdpSetup.GetDevice(i) <> -1 Then
@@ -66,12 +66,12 @@ Friend Class MainForm
 		StatusLabel.Text = "Searching DONE"
 	End Sub
 	
-	Private Sub UdpSetup_OnError(ByVal Code As UdpsAx.UdpsErrorT)
+	Private Sub UdpSetup_OnError(ByVal Code As UdpsAx.UdpsErrorT) Handles UdpSetup.OnError
 		SearchButton.Enabled = True
 		Select Case Code
-			Case UdpsAx.UdpsErrorT.UDPS_SEARCH_ERROR
+			Case UdpsAx.UdpsErrorT.UDPS_ERROR_SEARCH
 				StatusLabel.Text = "Searching ERROR"
-			Case UdpsAx.UdpsErrorT.UDPS_SETUP_ERROR
+			Case UdpsAx.UdpsErrorT.UDPS_ERROR_SETUP
 				StatusLabel.Text = "Setup ERROR"
 		End Select
 	End Sub
@@ -184,62 +184,62 @@ Friend Class MainForm
 		OutCheckBox(7).CheckState = GetBit(Value, &H80s)
 	End Sub
 	
-	Private Sub IoNvt_OnStatus(ByVal AIP As String, ByVal APort As Integer, ByVal AStatus As IoNvtAx.IoNvtStatusEventT)
+	Private Sub IoNvt_OnStatus(ByVal AIP As String, ByVal APort As Integer, ByVal AStatus As IoNvtAx.IoNvtStatusEventT) Handles IoNvt.OnStatus
 		Select Case AStatus
-			Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_CONNECTING
+			Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECTING
 				StatusLabel.Text = "Connecting..."
 				ConDisconButton.Text = "Close"
-			Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_ONLINE
+			Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECT
                 ConDisconButton.Text = "Disconnect"
                 StatusLabel.Text = "Connected"
                 ' Get input and output values on connection
                 IoNvt.GetInputs(2)
                 IoNvt.GetOutputs(2)
-            Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_OFFLINE
+            Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_DISCONNECT
                 ConDisconButton.Text = "Connect"
                 StatusLabel.Text = "Disconnected"
 		End Select
 	End Sub
 	
-    Private Sub IoNvt_OnBinaryEvent(ByVal AEvent As IoNvtAx.IoNvtBinaryEventT, ByVal AValue As Integer)
+    Private Sub IoNvt_OnBinaryEvent(ByVal AEvent As IoNvtAx.IoNvtBinaryEventT, ByVal AValue As Integer) Handles IoNvt.OnBinaryEvent
         Select Case AEvent
-            Case IoNvtAx.IoNvtBinaryEventT.IONVT_GET_INPUTS_DONE
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_GET_INPUTS
                 UpdateInCheckBox(AValue)
                 StatusLabel.Text = "Get inputs done"
             ' AValue is decoded as the whole input byte, not as a single pin.
-            Case IoNvtAx.IoNvtBinaryEventT.IONVT_CHANGE_INPUTS_DONE
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_INPUT_CHANGE
                 UpdateInCheckBox(AValue)
                 StatusLabel.Text = "Change input"
             ' The boxes are left alone because the user already set the changed box.
-            Case IoNvtAx.IoNvtBinaryEventT.IONVT_SET_OUTPUT_PIN_DONE
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_SET_OUTPUT_PIN
                 StatusLabel.Text = "Set output pin done"
-            Case IoNvtAx.IoNvtBinaryEventT.IONVT_SET_OUTPUTS_DONE
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_SET_OUTPUTS
                 UpdateOutCheckBox(AValue)
                 StatusLabel.Text = "Set outputs done"
-            Case IoNvtAx.IoNvtBinaryEventT.IONVT_GET_OUTPUTS_DONE
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_GET_OUTPUTS
                 UpdateOutCheckBox(AValue)
                 StatusLabel.Text = "Get outputs done"
         End Select
     End Sub
 
-    Private Sub IoNvt_OnError(ByVal ACode As IoNvtAx.IoNvtErrorT)
+    Private Sub IoNvt_OnError(ByVal ACode As IoNvtAx.IoNvtErrorT) Handles IoNvt.OnError
         Select Case ACode
             ' Only errors that end the connection reset the button to Connect.
-            Case IoNvtAx.IoNvtErrorT.IONVT_CONNECTION_ERROR
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_OPEN
                 StatusLabel.Text = "Connection error"
                 ConDisconButton.Text = "Connect"
-            Case IoNvtAx.IoNvtErrorT.IONVT_SET_OUTPUT_PIN_ERROR
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SET_OUTPUT_PIN
                 StatusLabel.Text = "Set output pin error"
-            Case IoNvtAx.IoNvtErrorT.IONVT_SET_OUTPUTS_ERROR
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SET_OUTPUTS
                 StatusLabel.Text = "Set outputs error"
-            Case IoNvtAx.IoNvtErrorT.IONVT_GET_OUTPUTS_ERROR
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_GET_OUTPUTS
                 StatusLabel.Text = "Get outputs error"
-            Case IoNvtAx.IoNvtErrorT.IONVT_GET_INPUTS_ERROR
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_GET_INPUTS
                 StatusLabel.Text = "Get inputs error"
-            Case IoNvtAx.IoNvtErrorT.IONVT_TEA_AUTH_ERROR
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_TEA_AUTH
                 StatusLabel.Text = "TEA auth. eror"
                 ConDisconButton.Text = "Connect"
-            Case IoNvtAx.IoNvtErrorT.IONVT_THREAD_EXIT
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_THREAD_EXIT
                 StatusLabel.Text = "Thread exit"
                 ConDisconButton.Text = "Connect"
         End Select

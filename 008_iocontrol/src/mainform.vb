@@ -67,8 +67,8 @@ Friend Class MainForm
 	Private Sub UdpSetup_OnError(ByVal Code As UdpsAx.UdpsErrorT) Handles UdpSetup.OnError
         SearchButton.Enabled = True
         Select Case Code
-            Case UdpsAx.UdpsErrorT.udpsErrorSearching : StatusLabel.Text = "Searching ERROR"
-            Case UdpsAx.UdpsErrorT.udpsErrorSetup : StatusLabel.Text = "Setup ERROR"
+            Case UdpsAx.UdpsErrorT.UDPS_ERROR_SEARCH : StatusLabel.Text = "Searching ERROR"
+            Case UdpsAx.UdpsErrorT.UDPS_ERROR_SETUP : StatusLabel.Text = "Setup ERROR"
         End Select
     End Sub
 	
@@ -76,7 +76,7 @@ Friend Class MainForm
         ' A new connection is opened only from the disconnected state. While connecting or
         ' connected, the same button closes, which is why OnStatus relabels it "Close" or
         ' "Disconnect".
-        If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.ioNvtStatusDisconnected) Then
+        If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED) Then
             Dim DoExit As Boolean
 
             ' An empty IP or port makes the click do nothing, with no status message.
@@ -90,15 +90,15 @@ Friend Class MainForm
 
             'NVT enable disable
             If NVTCheckBox.CheckState Then
-                IoNvt.Nvt = IoNvtAx.IoNvtNvtT.ioNvtNvtEnable
+                IoNvt.Nvt = 1
             Else
-                IoNvt.Nvt = IoNvtAx.IoNvtNvtT.ioNvtNvtDisable
+                IoNvt.Nvt = 0
             End If
             'TEA enable/disable
             If TEACheckBox.CheckState Then
-                IoNvt.Tea = IoNvtAx.IoNvtTeaT.ioNvtTeaEnable
+                IoNvt.Tea = 1
             Else
-                IoNvt.Tea = IoNvtAx.IoNvtTeaT.ioNvtTeaDisable
+                IoNvt.Tea = 0
             End If
             ' The keys are passed even when TEA is off. The default text is four groups of eight
             ' hex digits separated by colons.
@@ -188,16 +188,16 @@ Friend Class MainForm
 	
 	Private Sub IoNvt_OnStatus(ByVal AIP As String, ByVal APort As Integer, ByVal AStatus As IoNvtAx.IoNvtStatusEventT) Handles IoNvt.OnStatus
         Select Case (AStatus)
-            Case IoNvtAx.IoNvtStatusEventT.ioNvtStatusConnecting
+            Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECTING
                 StatusLabel.Text = "Connecting..."
                 ConDisconButton.Text = "Close"
-            Case IoNvtAx.IoNvtStatusEventT.ioNvtStatusConnected
+            Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECT
                 ConDisconButton.Text = "Disconnect"
                 StatusLabel.Text = "Connected"
                 'Get inputs and outputs
                 IoNvt.GetInputs(2)
                 IoNvt.GetOutputs(2)
-            Case IoNvtAx.IoNvtStatusEventT.ioNvtStatusDisconnected
+            Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_DISCONNECT
                 ConDisconButton.Text = "Connect"
                 StatusLabel.Text = "Disconnected"
         End Select
@@ -205,18 +205,18 @@ Friend Class MainForm
 	
 	Private Sub IoNvt_OnBinaryEvent(ByVal AEvent As IoNvtAx.IoNvtBinaryEventT, ByVal AValue As Integer) Handles IoNvt.OnBinaryEvent
         Select Case (AEvent)
-            Case IoNvtAx.IoNvtBinaryEventT.ioNvtEventGetInputsDone
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_GET_INPUTS
                 UpdateInCheckBox(AValue)
                 StatusLabel.Text = "Get inputs done"
-            Case IoNvtAx.IoNvtBinaryEventT.ioNvtEventChangeInputDone
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_INPUT_CHANGE
                 UpdateInCheckBox(AValue)
                 StatusLabel.Text = "Change input"
-            Case IoNvtAx.IoNvtBinaryEventT.ioNvtEventSetOutputPinDone
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_SET_OUTPUT_PIN
                 StatusLabel.Text = "Set output pin done"
-            Case IoNvtAx.IoNvtBinaryEventT.ioNvtEventSetOutputsDone
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_SET_OUTPUTS
                 UpdateOutCheckBox(AValue)
                 StatusLabel.Text = "Set outputs done"
-            Case IoNvtAx.IoNvtBinaryEventT.ioNvtEventGetOutputsDone
+            Case IoNvtAx.IoNvtBinaryEventT.IONVT_EVENT_GET_OUTPUTS
                 UpdateOutCheckBox(AValue)
                 StatusLabel.Text = "Get outputs done"
         End Select
@@ -228,21 +228,21 @@ Friend Class MainForm
 	''' </summary>
 	Private Sub IoNvt_OnError(ByVal ACode As IoNvtAx.IoNvtErrorT) Handles IoNvt.OnError
         Select Case (ACode)
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorConnection
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_OPEN
                 StatusLabel.Text = "Connection error"
                 ConDisconButton.Text = "Connect"
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorSetOutputPin
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SET_OUTPUT_PIN
                 StatusLabel.Text = "Set output pin error"
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorSetOutputs
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SET_OUTPUTS
                 StatusLabel.Text = "Set outputs error"
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorGetOutputs
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_GET_OUTPUTS
                 StatusLabel.Text = "Get outputs error"
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorGetInputs
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_GET_INPUTS
                 StatusLabel.Text = "Get inputs error"
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorTeaAuth
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_TEA_AUTH
                 StatusLabel.Text = "TEA auth. eror"
                 ConDisconButton.Text = "Connect"
-            Case IoNvtAx.IoNvtErrorT.ioNvtErrorThreadExit
+            Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_THREAD_EXIT
                 StatusLabel.Text = "Thread exit"
                 ConDisconButton.Text = "Connect"
         End Select

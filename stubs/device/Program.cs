@@ -1,6 +1,7 @@
 // Device stand-in's start: options, the ports it prints, and the commands it takes on its standard input.
 //   options:  --udp N (UDP search port, default 9801)  --io N (I/O module, default 9100)
 //             --setup N (I/O module's TCP setup port, default 9999)
+//             --key K (the I/O module and buffer device require a TEA login with this key)
 //             --buffer N (buffer device, default 9200)  --http N (sensor monitor, default 8080)
 //             a port of 0 takes a free one.
 //   commands: one a line on standard input, passed to every device (see each device's file).
@@ -15,8 +16,9 @@ namespace DeviceStandIn
         {
             var options = new Dictionary<string, string> { { "--udp", "9801" }, { "--io", "9100" }, { "--setup", "9999" }, { "--buffer", "9200" }, { "--http", "8080" } };
             for (int i = 0; i + 1 < args.Length; i += 2) options[args[i]] = args[i + 1];
+            uint[] key = options.ContainsKey("--key") ? ComStandIn.Tea.ParseKey(options["--key"]) : null;
             var devices = new Devices(int.Parse(options["--udp"]),
-                new IoModule { Port = int.Parse(options["--io"]), SetupPort = int.Parse(options["--setup"]) },
+                new IoModule { Port = int.Parse(options["--io"]), SetupPort = int.Parse(options["--setup"]), Key = key, Tea = key == null ? 0 : 1 },
                 new BufferDevice { Port = int.Parse(options["--buffer"]) },
                 new SensorMonitor { Port = int.Parse(options["--http"]) });
             devices.Start();
