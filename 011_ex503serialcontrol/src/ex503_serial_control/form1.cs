@@ -12,6 +12,20 @@ namespace ex503_serial_control
             InitializeComponent();
         }
 
+        private void Form1_Load(object sender, EventArgs e)
+        {
+            UdpSetup = new UdpsAx.Udps();
+            NVT = new IoNvtAx.IoNvt();
+
+            UdpSetup.OnSearching += UdpSetup_OnSearching;
+            UdpSetup.OnSearch += UdpSetup_OnSearch;
+            UdpSetup.OnError += UdpSetup_OnError;
+            NVT.OnStatus += NVT_OnStatus;
+            NVT.OnReceive += NVT_OnReceive;
+            NVT.OnSerial += NVT_OnSerial;
+            NVT.OnError += NVT_OnError;
+        }
+
         private void SearchButton_Click(object sender, EventArgs e)
         {
             UdpSetup.Search();     
@@ -98,7 +112,7 @@ namespace ex503_serial_control
         {
             // Only the CLOSE status opens a connection. Any other status, including the OPENING
             // phase shown as "Close", sends this click to NVT.Close().
-            if (NVT.GetStatus() == IoNvtAx.IoNvtStatusT.IO_NVT_STATUS_CLOSE)
+            if (NVT.GetStatus() == IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED)
             {
                 // A blank IP or port does nothing and shows no message.
                 if ((IPEdit.Text == "") || (PortEdit.Text == "")) return;
@@ -157,12 +171,12 @@ namespace ex503_serial_control
 
             switch (AStatus)
             {
-                case IoNvtAx.IoNvtStatusEventT.IO_NVT_EVENT_OPENING:
+                case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECTING:
                     StatusLabel.Text = "Connecting...";
                     ConDisconButton.Text = "Close";
                     break;
 
-                case IoNvtAx.IoNvtStatusEventT.IO_NVT_EVENT_OPEN:
+                case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECT:
                     ConDisconButton.Text = "Disconnect";
                     StatusLabel.Text = "Connected";
                     // After each connect, the GUI and the device are brought into agreement. With
@@ -181,7 +195,7 @@ namespace ex503_serial_control
                     }
                     break;
 
-                case IoNvtAx.IoNvtStatusEventT.IO_NVT_EVENT_CLOSE:
+                case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_DISCONNECT:
                     ConDisconButton.Text = "Connect";
                     StatusLabel.Text = "Disconnected";
                     break;
@@ -224,20 +238,20 @@ namespace ex503_serial_control
             {
                 // Only a connect error resets the button text. Send, set and get errors leave the
                 // connection state and button as they were.
-                case IoNvtAx.IoNvtErrorT.IO_NVT_ERROR_CONNECT:
+                case IoNvtAx.IoNvtErrorT.IONVT_ERROR_OPEN:
                     StatusLabel.Text = "Connection error";
                     ConDisconButton.Text = "Connect";
                     break;
 
-                case IoNvtAx.IoNvtErrorT.IO_NVT_ERROR_SEND:
+                case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SEND:
                     StatusLabel.Text = "Send data error";
                     break;
 
-                case IoNvtAx.IoNvtErrorT.IO_NVT_ERROR_SET:
+                case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SET_SERIAL:
                     StatusLabel.Text = "Set settings error";
                     break;
 
-                case IoNvtAx.IoNvtErrorT.IO_NVT_ERROR_GET:
+                case IoNvtAx.IoNvtErrorT.IONVT_ERROR_GET_SERIAL:
                     StatusLabel.Text = "Get settings error";
                     break;
             }
@@ -252,95 +266,95 @@ namespace ex503_serial_control
         {
             switch (BaudrateComboBox.SelectedIndex)
             {
-                case 0: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_300;
+                case 0: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_300;
                     break;
 
-                case 1: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_600;
+                case 1: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_600;
                     break;
 
-                case 2: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_1200;
+                case 2: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_1200;
                     break;
 
-                case 3: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_2400;
+                case 3: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_2400;
                     break;
 
-                case 4: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_4800;
+                case 4: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_4800;
                     break;
 
-                case 5: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_9600;
+                case 5: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_9600;
                     break;
 
-                case 6: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_19200;
+                case 6: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_19200;
                     break;
 
-                case 7: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_38400;
+                case 7: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_38400;
                     break;
 
-                case 8: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_57600;
+                case 8: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_57600;
                     break;
 
-                case 9: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_115200;
+                case 9: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_115200;
                     break;
 
-                default: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_9600;
+                default: ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_9600;
                     break;
 
             }
 
             switch (ParityComboBox.SelectedIndex)
             {
-                case 0: ASettings.Parity = IoNvtAx.IoNvtParityT.IO_NVT_PARITY_NONE;
+                case 0: ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_NONE;
                     break;
 
-                case 1: ASettings.Parity = IoNvtAx.IoNvtParityT.IO_NVT_PARITY_ODD;
+                case 1: ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_ODD;
                     break;
 
-                case 2: ASettings.Parity = IoNvtAx.IoNvtParityT.IO_NVT_PARITY_EVEN;
+                case 2: ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_EVEN;
                     break;
 
-                case 3: ASettings.Parity = IoNvtAx.IoNvtParityT.IO_NVT_PARITY_MARK;
+                case 3: ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_MARK;
                     break;
 
-                default: ASettings.Parity = IoNvtAx.IoNvtParityT.IO_NVT_PARITY_NONE;
+                default: ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_NONE;
                     break;
             }
 
             switch (DatasizeComboBox.SelectedIndex)
             {
-                case 0: ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IO_NVT_DATASIZE_7;
+                case 0: ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_7;
                     break;
 
-                case 1: ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IO_NVT_DATASIZE_8;
+                case 1: ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_8;
                     break;
 
-                default: ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IO_NVT_DATASIZE_8;
+                default: ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_8;
                     break;
             }
 
             switch (HandshakeComboBox.SelectedIndex)
             {
-                case 0: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_NONE;
+                case 0: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_NONE;
                     break;
 
-                case 1: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_RTS_CTS;
+                case 1: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_RTSCTS;
                     break;
 
-                case 2: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_XONXOFF;
+                case 2: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_XONXOFF;
                     break;
 
-                default: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_NONE;
+                default: ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_NONE;
                     break;
             }
 
             switch (StopbitsComboBox.SelectedIndex)
             {
-                case 0: ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IO_NVT_STOPBITS_1;
+                case 0: ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_1;
                     break;
 
-                case 1: ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IO_NVT_STOPBITS_2;
+                case 1: ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_2;
                     break;
 
-                default: ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IO_NVT_STOPBITS_1;
+                default: ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_1;
                     break;
             }
 
@@ -355,43 +369,43 @@ namespace ex503_serial_control
         {
             switch (ASettings.Baudrate)
             {
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_300:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_300:
                     BaudrateComboBox.SelectedIndex = 0;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_600:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_600:
                     BaudrateComboBox.SelectedIndex = 1;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_1200:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_1200:
                     BaudrateComboBox.SelectedIndex = 2;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_2400:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_2400:
                     BaudrateComboBox.SelectedIndex = 3;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_4800:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_4800:
                     BaudrateComboBox.SelectedIndex = 4;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_9600:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_9600:
                     BaudrateComboBox.SelectedIndex = 5;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_19200:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_19200:
                     BaudrateComboBox.SelectedIndex = 6;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_38400:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_38400:
                     BaudrateComboBox.SelectedIndex = 7;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_57600:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_57600:
                     BaudrateComboBox.SelectedIndex = 8;
                     break;
 
-                case IoNvtAx.IoNvtBaudrateT.IO_NVT_BAUDRATE_115200:
+                case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_115200:
                     BaudrateComboBox.SelectedIndex = 9;
                     break;
 
@@ -402,19 +416,19 @@ namespace ex503_serial_control
 
             switch (ASettings.Parity)
             {
-                case IoNvtAx.IoNvtParityT.IO_NVT_PARITY_NONE:
+                case IoNvtAx.IoNvtParityT.IONVT_PARITY_NONE:
                     ParityComboBox.SelectedIndex = 0;
                     break;
 
-                case IoNvtAx.IoNvtParityT.IO_NVT_PARITY_ODD:
+                case IoNvtAx.IoNvtParityT.IONVT_PARITY_ODD:
                     ParityComboBox.SelectedIndex = 1;
                     break;
 
-                case IoNvtAx.IoNvtParityT.IO_NVT_PARITY_EVEN:
+                case IoNvtAx.IoNvtParityT.IONVT_PARITY_EVEN:
                     ParityComboBox.SelectedIndex = 2;
                     break;
 
-                case IoNvtAx.IoNvtParityT.IO_NVT_PARITY_MARK:
+                case IoNvtAx.IoNvtParityT.IONVT_PARITY_MARK:
                     ParityComboBox.SelectedIndex = 3;
                     break;
 
@@ -424,11 +438,11 @@ namespace ex503_serial_control
 
             switch (ASettings.Datasize)
             {
-                case IoNvtAx.IoNvtDatasizeT.IO_NVT_DATASIZE_7:
+                case IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_7:
                     DatasizeComboBox.SelectedIndex = 0;
                     break;
 
-                case IoNvtAx.IoNvtDatasizeT.IO_NVT_DATASIZE_8:
+                case IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_8:
                     DatasizeComboBox.SelectedIndex = 1;
                     break;
 
@@ -438,15 +452,15 @@ namespace ex503_serial_control
 
             switch (ASettings.Handshake)
             {
-                case IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_NONE:
+                case IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_NONE:
                     HandshakeComboBox.SelectedIndex = 0;
                     break;
 
-                case IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_RTS_CTS:
+                case IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_RTSCTS:
                     HandshakeComboBox.SelectedIndex = 1;
                     break;
 
-                case IoNvtAx.IoNvtHandshakeT.IO_NVT_HANDSHAKE_XONXOFF:
+                case IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_XONXOFF:
                     HandshakeComboBox.SelectedIndex = 2;
                     break;
 
@@ -456,11 +470,11 @@ namespace ex503_serial_control
 
             switch (ASettings.Stopbits)
             {
-                case IoNvtAx.IoNvtStopbitsT.IO_NVT_STOPBITS_1:
+                case IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_1:
                     StopbitsComboBox.SelectedIndex = 0;
                     break;
 
-                case IoNvtAx.IoNvtStopbitsT.IO_NVT_STOPBITS_2:
+                case IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_2:
                     StopbitsComboBox.SelectedIndex = 1;
                     break;
 

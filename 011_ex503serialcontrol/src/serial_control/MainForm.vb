@@ -74,9 +74,9 @@ Friend Class MainForm
     SearchButton.Enabled = True
 
     Select Case Code
-      Case UdpsAx.UdpsErrorT.UDPS_EE_SEARCH
+      Case UdpsAx.UdpsErrorT.UDPS_ERROR_SEARCH
         StatusLabel.Text = "Searching ERROR"
-      Case UdpsAx.UdpsErrorT.UDPS_EE_SETUP
+      Case UdpsAx.UdpsErrorT.UDPS_ERROR_SETUP
         StatusLabel.Text = "Setup ERROR"
     End Select
   End Sub
@@ -84,7 +84,7 @@ Friend Class MainForm
   Private Sub ConDisconButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConDisconButton.Click
     ' The button toggles on the library's status. Any state other than closed, including a connect
     ' still in progress (button reads "Close"), makes the click call Close.
-    If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IO_STATUS_CLOSED) Then
+    If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED) Then
       ' An empty IP or port silently cancels the connect. A port that is not numeric makes CInt
       ' throw.
       If ((IPEdit.Text = "") Or (PortEdit.Text = "")) Then Exit Sub
@@ -134,10 +134,10 @@ Friend Class MainForm
   Private Sub IoNvt_OnStatus(ByVal AIP As String, ByVal APort As Integer, ByVal AStatus As IoNvtAx.IoNvtStatusEventT) Handles IoNvt.OnStatus
     Dim LSerial As IoNvtAx.IoNvtSerialT
     Select Case AStatus
-      Case IoNvtAx.IoNvtStatusEventT.IO_EVENT_CONNECT
+      Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECTING
         StatusLabel.Text = "Connecting..."
         ConDisconButton.Text = "Close"
-      Case IoNvtAx.IoNvtStatusEventT.IO_EVENT_OPEN
+      Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECT
         ConDisconButton.Text = "Disconnect"
         StatusLabel.Text = "Connected"
         ' The checkbox decides the direction after connecting. Checked pushes the GUI settings to
@@ -150,7 +150,7 @@ Friend Class MainForm
           IoNvt.GetSerial(2)
           StatusLabel.Text = "Reading settings..."
         End If
-      Case IoNvtAx.IoNvtStatusEventT.IO_EVENT_CLOSE
+      Case IoNvtAx.IoNvtStatusEventT.IONVT_STATUS_EVENT_DISCONNECT
         ConDisconButton.Text = "Connect"
         StatusLabel.Text = "Disconnected"
     End Select
@@ -196,19 +196,19 @@ Friend Class MainForm
   ''' </summary>
   Private Sub IoNvt_OnError(ByVal ACode As IoNvtAx.IoNvtErrorT) Handles IoNvt.OnError
     Select Case ACode
-      Case IoNvtAx.IoNvtErrorT.IO_EE_CONNECT
+      Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_OPEN
         StatusLabel.Text = "Connection error"
         ConDisconButton.Text = "Connect"
-      Case IoNvtAx.IoNvtErrorT.IO_EE_WRITE_DATA
+      Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SEND
         StatusLabel.Text = "Send data error"
-      Case IoNvtAx.IoNvtErrorT.IO_EE_SET_SERIAL
+      Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_SET_SERIAL
         StatusLabel.Text = "Set settings error"
-      Case IoNvtAx.IoNvtErrorT.IO_EE_GET_SERIAL
+      Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_GET_SERIAL
         StatusLabel.Text = "Get settings error"
-      Case IoNvtAx.IoNvtErrorT.IO_EE_AUTH
+      Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_TEA_AUTH
         StatusLabel.Text = "TEA auth. eror"
         ConDisconButton.Text = "Connect"
-      Case IoNvtAx.IoNvtErrorT.IO_EE_EXIT
+      Case IoNvtAx.IoNvtErrorT.IONVT_ERROR_THREAD_EXIT
         StatusLabel.Text = "Thread exit"
         ConDisconButton.Text = "Connect"
     End Select
@@ -221,44 +221,44 @@ Friend Class MainForm
   ''' </summary>
   Private Sub GUIToStruct(ByRef ASettings As IoNvtAx.IoNvtSerialT)
     Select Case BaudrateComboBox.SelectedIndex
-      Case 0 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_300
-      Case 1 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_600
-      Case 2 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_1200
-      Case 3 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_2400
-      Case 4 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_4800
-      Case 5 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_9600
-      Case 6 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_19200
-      Case 7 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_38400
-      Case 8 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_57600
-      Case 9 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_115200
-      Case Else : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.BR_9600
+      Case 0 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_300
+      Case 1 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_600
+      Case 2 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_1200
+      Case 3 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_2400
+      Case 4 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_4800
+      Case 5 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_9600
+      Case 6 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_19200
+      Case 7 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_38400
+      Case 8 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_57600
+      Case 9 : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_115200
+      Case Else : ASettings.Baudrate = IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_9600
     End Select
 
     Select Case ParityComboBox.SelectedIndex
-      Case 0 : ASettings.Parity = IoNvtAx.IoNvtParityT.PY_NONE
-      Case 1 : ASettings.Parity = IoNvtAx.IoNvtParityT.PY_ODD
-      Case 2 : ASettings.Parity = IoNvtAx.IoNvtParityT.PY_EVEN
-      Case 3 : ASettings.Parity = IoNvtAx.IoNvtParityT.PY_MARK
-      Case Else : ASettings.Parity = IoNvtAx.IoNvtParityT.PY_NONE
+      Case 0 : ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_NONE
+      Case 1 : ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_ODD
+      Case 2 : ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_EVEN
+      Case 3 : ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_MARK
+      Case Else : ASettings.Parity = IoNvtAx.IoNvtParityT.IONVT_PARITY_NONE
     End Select
 
     Select Case DatasizeComboBox.SelectedIndex
-      Case 0 : ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.DS_7
-      Case 1 : ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.DS_8
-      Case Else : ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.DS_8
+      Case 0 : ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_7
+      Case 1 : ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_8
+      Case Else : ASettings.Datasize = IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_8
     End Select
 
     Select Case HandshakeComboBox.SelectedIndex
-      Case 0 : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.HS_NONE
-      Case 1 : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.HS_RTS_CTS
-      Case 2 : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.HS_XON_XOFF
-      Case Else : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.HS_NONE
+      Case 0 : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_NONE
+      Case 1 : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_RTSCTS
+      Case 2 : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_XONXOFF
+      Case Else : ASettings.Handshake = IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_NONE
     End Select
 
     Select Case StopbitsComboBox.SelectedIndex
-      Case 0 : ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.SB_1
-      Case 1 : ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.SB_2
-      Case Else : ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.SB_1
+      Case 0 : ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_1
+      Case 1 : ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_2
+      Case Else : ASettings.Stopbits = IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_1
     End Select
   End Sub
 
@@ -268,43 +268,43 @@ Friend Class MainForm
   ''' </summary>
   Private Sub StructToGUI(ByRef ASettings As IoNvtAx.IoNvtSerialT)
     Select Case ASettings.Baudrate
-      Case IoNvtAx.IoNvtBaudrateT.BR_300 : BaudrateComboBox.SelectedIndex = 0
-      Case IoNvtAx.IoNvtBaudrateT.BR_600 : BaudrateComboBox.SelectedIndex = 1
-      Case IoNvtAx.IoNvtBaudrateT.BR_1200 : BaudrateComboBox.SelectedIndex = 2
-      Case IoNvtAx.IoNvtBaudrateT.BR_2400 : BaudrateComboBox.SelectedIndex = 3
-      Case IoNvtAx.IoNvtBaudrateT.BR_4800 : BaudrateComboBox.SelectedIndex = 4
-      Case IoNvtAx.IoNvtBaudrateT.BR_9600 : BaudrateComboBox.SelectedIndex = 5
-      Case IoNvtAx.IoNvtBaudrateT.BR_19200 : BaudrateComboBox.SelectedIndex = 6
-      Case IoNvtAx.IoNvtBaudrateT.BR_38400 : BaudrateComboBox.SelectedIndex = 7
-      Case IoNvtAx.IoNvtBaudrateT.BR_57600 : BaudrateComboBox.SelectedIndex = 8
-      Case IoNvtAx.IoNvtBaudrateT.BR_115200 : BaudrateComboBox.SelectedIndex = 9
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_300 : BaudrateComboBox.SelectedIndex = 0
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_600 : BaudrateComboBox.SelectedIndex = 1
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_1200 : BaudrateComboBox.SelectedIndex = 2
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_2400 : BaudrateComboBox.SelectedIndex = 3
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_4800 : BaudrateComboBox.SelectedIndex = 4
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_9600 : BaudrateComboBox.SelectedIndex = 5
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_19200 : BaudrateComboBox.SelectedIndex = 6
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_38400 : BaudrateComboBox.SelectedIndex = 7
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_57600 : BaudrateComboBox.SelectedIndex = 8
+      Case IoNvtAx.IoNvtBaudrateT.IONVT_BAUDRATE_115200 : BaudrateComboBox.SelectedIndex = 9
       Case Else : BaudrateComboBox.SelectedIndex = 5
     End Select
 
     Select Case ASettings.Parity
-      Case IoNvtAx.IoNvtParityT.PY_NONE : ParityComboBox.SelectedIndex = 0
-      Case IoNvtAx.IoNvtParityT.PY_ODD : ParityComboBox.SelectedIndex = 1
-      Case IoNvtAx.IoNvtParityT.PY_EVEN : ParityComboBox.SelectedIndex = 2
-      Case IoNvtAx.IoNvtParityT.PY_MARK : ParityComboBox.SelectedIndex = 3
+      Case IoNvtAx.IoNvtParityT.IONVT_PARITY_NONE : ParityComboBox.SelectedIndex = 0
+      Case IoNvtAx.IoNvtParityT.IONVT_PARITY_ODD : ParityComboBox.SelectedIndex = 1
+      Case IoNvtAx.IoNvtParityT.IONVT_PARITY_EVEN : ParityComboBox.SelectedIndex = 2
+      Case IoNvtAx.IoNvtParityT.IONVT_PARITY_MARK : ParityComboBox.SelectedIndex = 3
       Case Else : ParityComboBox.SelectedIndex = 0
     End Select
 
     Select Case ASettings.Datasize
-      Case IoNvtAx.IoNvtDatasizeT.DS_7 : DatasizeComboBox.SelectedIndex = 0
-      Case IoNvtAx.IoNvtDatasizeT.DS_8 : DatasizeComboBox.SelectedIndex = 1
+      Case IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_7 : DatasizeComboBox.SelectedIndex = 0
+      Case IoNvtAx.IoNvtDatasizeT.IONVT_DATASIZE_8 : DatasizeComboBox.SelectedIndex = 1
       Case Else : DatasizeComboBox.SelectedIndex = 1
     End Select
 
     Select Case ASettings.Handshake
-      Case IoNvtAx.IoNvtHandshakeT.HS_NONE : HandshakeComboBox.SelectedIndex = 0
-      Case IoNvtAx.IoNvtHandshakeT.HS_RTS_CTS : HandshakeComboBox.SelectedIndex = 1
-      Case IoNvtAx.IoNvtHandshakeT.HS_XON_XOFF : HandshakeComboBox.SelectedIndex = 2
+      Case IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_NONE : HandshakeComboBox.SelectedIndex = 0
+      Case IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_RTSCTS : HandshakeComboBox.SelectedIndex = 1
+      Case IoNvtAx.IoNvtHandshakeT.IONVT_HANDSHAKE_XONXOFF : HandshakeComboBox.SelectedIndex = 2
       Case Else : HandshakeComboBox.SelectedIndex = 0
     End Select
 
     Select Case ASettings.Stopbits
-      Case IoNvtAx.IoNvtStopbitsT.SB_1 : StopbitsComboBox.SelectedIndex = 0
-      Case IoNvtAx.IoNvtStopbitsT.SB_2 : StopbitsComboBox.SelectedIndex = 1
+      Case IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_1 : StopbitsComboBox.SelectedIndex = 0
+      Case IoNvtAx.IoNvtStopbitsT.IONVT_STOPBITS_2 : StopbitsComboBox.SelectedIndex = 1
       Case Else : StopbitsComboBox.SelectedIndex = 0
     End Select
   End Sub
