@@ -37,6 +37,19 @@ Public MustInherit Class FormTest
         Assert.True(condition(), "timed out")
     End Sub
 
+    ' Acts on the first form of type T once it is shown (a modal dialog, say)
+    Protected Shared Sub WhenShown(Of T As Form)(action As Action(Of T))
+        Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim shown = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                If shown Is Nothing Then Exit Sub
+                timer.Stop()
+                action(shown)
+            End Sub
+        timer.Start()
+    End Sub
+
     ' Pumps messages for a while
     Protected Shared Sub Pump(milliseconds As Integer)
         Dim ends = DateTime.Now.AddMilliseconds(milliseconds)

@@ -23,19 +23,19 @@ Friend Class FormMain
 	End Sub
 	''' <summary>
 	''' Syncs every control with PsDowl's status and the chosen mode. Settings are editable only
-	''' while the status is PD_STATUS_CLOSE. Download All and Delete work only as a client in RepBuf
+	''' while the status is PSDOWL_STATUS_CLOSE. Download All and Delete work only as a client in RepBuf
 	''' mode (index 1).
 	''' </summary>
 	Private Sub UpdateGUI()
 		Dim Enable As Boolean
 		Select Case PsDowl.GetStatus
-			Case IoNvtAx.PsDowlStatusT.PD_STATUS_CLOSE : Enable = 1
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE : Enable = 1
 			Case Else : Enable = 0
 		End Select
 		If ServerCheckBox.CheckState <> 0 Then
 			Select Case PsDowl.GetStatus
-				Case IOnvtAx.PsDowlStatusT.PD_STATUS_CLOSE : GetButton.Text = "&Listen"
-				Case IOnvtAx.PsDowlStatusT.PD_STATUS_LISTEN : GetButton.Text = "&Close"
+				Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE : GetButton.Text = "&Listen"
+				Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN : GetButton.Text = "&Close"
 				Case Else : GetButton.Text = "&Disconnect"
 			End Select
 			GetAllButton.Enabled = 0
@@ -164,7 +164,7 @@ Friend Class FormMain
 	''' </summary>
 	Private Sub GetButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetButton.Click
 		Select Case PsDowl.GetStatus
-			Case IoNvtAx.PsDowlStatusT.PD_STATUS_CLOSE
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE
 				LogListBox.Items.Clear()
 				GUIToObject
 				If ServerCheckBox.CheckState = 0 Then
@@ -172,7 +172,7 @@ Friend Class FormMain
 				Else
 					PsDowl.Listen
 				End If
-			Case IoNvtAx.PsDowlStatusT.PD_STATUS_LISTEN : PsDowl.Close
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN : PsDowl.Close
 			Case Else
 				If ServerCheckBox.CheckState = 0 Then
 					PsDowl.Close
@@ -220,13 +220,13 @@ Friend Class FormMain
 	''' </summary>
 	Private Sub PsDowl_OnStatus(ByVal AIP As String, ByVal APort As Integer, ByVal AStatus As IoNvtAx.PsDowlStatusT) Handles PsDowl.OnStatus
 		Select Case AStatus
-			Case IOnvtAx.PsDowlStatusT.PD_STATUS_CONNECT
+			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_CONNECTING
 				StatusBar.Text = "Connecting..."
 				LogMessage("Connecting to device " & AIP & ":" & Str(APort) & "..")
 				Counter = 0
 				CountLabel.Text = Str(Counter) & " bytes"
 				AutoLabel.Text = "-"
-			Case IOnvtAx.PsDowlStatusT.PD_STATUS_GET, IOnvtAx.PsDowlStatusT.PD_STATUS_GETALL, IOnvtAx.PsDowlStatusT.PD_STATUS_DELETE
+			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD, IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD_ALL, IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DELETE
 				StatusBar.Text = "Connected"
 				If PsDowl.Server = 1 Then
 					LogMessage("Client device " & AIP & ":" & Str(APort) & " connected")
@@ -234,13 +234,13 @@ Friend Class FormMain
 					LogMessage("Connection to the device " & AIP & ":" & Str(APort))
 				End If
 				LogMessage("Please, wait...")
-			Case IOnvtAx.PsDowlStatusT.PD_STATUS_LISTEN
+			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN
 				StatusBar.Text = "Listen"
 				LogMessage("Listening on port " & Str(APort) & " successfully")
 				Counter = 0
 				CountLabel.Text = Str(Counter) & " bytes"
 				AutoLabel.Text = "-"
-			Case IOnvtAx.PsDowlStatusT.PD_STATUS_CLOSE
+			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE
 				StatusBar.Text = "Close"
 				LogMessage("Close server listening on port " & Str(APort))
 		End Select
@@ -293,11 +293,11 @@ Friend Class FormMain
         ' Success is logged only when AReady is 1. Other disconnects log just the address.
         If AReady = 1 Then
             Select Case AStatus
-                Case IOnvtAx.PsDowlStatusT.PD_STATUS_GET
+                Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD
                     LogMessage("Download data was sufccessful")
-                Case IOnvtAx.PsDowlStatusT.PD_STATUS_GETALL
+                Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD_ALL
                     LogMessage("Download all data was sufccessful")
-                Case IOnvtAx.PsDowlStatusT.PD_STATUS_DELETE
+                Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DELETE
                     LogMessage("Delete buffer was sufccessful")
             End Select
         End If
@@ -307,10 +307,10 @@ Friend Class FormMain
     Private Sub PsDowl_OnError(ByVal ACode As IoNvtAx.PsDowlErrorT, ByVal ASdkCode As Integer, ByVal ASdkDesc As String) Handles PsDowl.OnError
         Select Case ACode
             ' The address comes from PsDowl, set by GUIToObject, since the event carries none.
-            Case IOnvtAx.PsDowlErrorT.PD_ERROR_CONNECT : LogMessage("Error: Connect to device " & PsDowl.IP & ":" & Str(PsDowl.Port) & " failed")
-            Case IOnvtAx.PsDowlErrorT.PD_ERROR_LISTEN : LogMessage("Error: Listening on port " & Str(PsDowl.Port) & " failed")
-            Case IOnvtAx.PsDowlErrorT.PD_ERROR_AUTH : LogMessage("Error: Authorization failed")
-            Case IOnvtAx.PsDowlErrorT.PD_ERROR_SDK : LogMessage("Error: " & ASdkDesc)
+            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_CONNECT : LogMessage("Error: Connect to device " & PsDowl.IP & ":" & Str(PsDowl.Port) & " failed")
+            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_LISTEN : LogMessage("Error: Listening on port " & Str(PsDowl.Port) & " failed")
+            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_TEA_AUTH : LogMessage("Error: Authorization failed")
+            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_SDK : LogMessage("Error: " & ASdkDesc)
             Case Else : LogMessage("Error " & Str(ASdkCode) & ": " & ASdkDesc)
         End Select
         UpdateGUI()

@@ -44,6 +44,18 @@ namespace ComStandIn
             lock (sinks) sinks.Remove(dwCookie);
         }
 
+        // Unadvises the first sink that matches: what the stand-ins' event remove accessors do
+        public void Unadvise(Func<object, bool> match)
+        {
+            lock (sinks)
+                foreach (var sink in sinks)
+                    if (match(sink.Value))
+                    {
+                        sinks.Remove(sink.Key);
+                        return;
+                    }
+        }
+
         public void GetConnectionInterface(out Guid pIID)
         {
             pIID = iid;

@@ -88,22 +88,15 @@ namespace IoNvtAx
             }
             try
             {
-                string line = reader.ReadLine();
-                if (line != null && line.StartsWith("TEA "))
+                if (!ComStandIn.Tea.Login(reader, writer, tea, keys))
                 {
-                    uint[] key = ComStandIn.Tea.ParseKey(keys);
-                    if (tea == 1 && key != null) writer.WriteLine("AUTH " + ComStandIn.Tea.Encrypt(line.Substring(4), key));
-                    line = tea == 1 && key != null ? reader.ReadLine() : null;
-                    if (line != "READY")
-                    {
-                        if (Closed(connection)) return;
-                        Error(IoNvtErrorT.IONVT_ERROR_TEA_AUTH);
-                        return;
-                    }
+                    if (Closed(connection)) return;
+                    Error(IoNvtErrorT.IONVT_ERROR_TEA_AUTH);
+                    return;
                 }
-                else if (line != "READY") throw new IOException("no answer");
                 status = IoNvtStatusT.IONVT_STATUS_CONNECTED;
                 events.Raise<IIoNvtEvents>(sink => sink.OnStatus(ip, port, IoNvtStatusEventT.IONVT_STATUS_EVENT_CONNECT));
+                string line;
                 while ((line = reader.ReadLine()) != null) Answer(line);
             }
             catch (Exception) { }
@@ -129,7 +122,7 @@ namespace IoNvtAx
             string[] words = line.Split(' ');
             if (words[0] == "DATA")
             {
-                byte[] data = Enumerable.Range(0, words[1].Length / 2).Select(i => Convert.ToByte(words[1].Substring(2 * i, 2), 16)).ToArray();
+                byte[] data = Hex.Decode(words[1]);
                 events.Post(() =>
                 {
                     lock (received) received.AddRange(data);
@@ -284,7 +277,7 @@ namespace IoNvtAx
 
         private int WriteBytes(byte[] data)
         {
-            return Send("DATA " + BitConverter.ToString(data).Replace("-", ""), IoNvtErrorT.IONVT_ERROR_SEND);
+            return Send("DATA " + Hex.Encode(data), IoNvtErrorT.IONVT_ERROR_SEND);
         }
 
         public object ReadArray(int ASize)

@@ -1,8 +1,10 @@
 // The Tiny Encryption Algorithm (TEA, 32 cycles) for the stand-ins' challenge-response login: the
 // device sends a challenge of two 32-bit words, the client answers it encrypted with the shared key
-// (four 32-bit words, written as four hex words separated by colons).
+// (four 32-bit words, written as four hex words separated by colons). Both sides of the login:
+// the device sends "READY", or "TEA v0 v1" and then "READY" or "DENIED" for the client's "AUTH w0 w1".
 using System;
 using System.Globalization;
+using System.IO;
 
 namespace ComStandIn
 {
@@ -33,7 +35,34 @@ namespace ComStandIn
             return v0.ToString("X8") + " " + v1.ToString("X8");
         }
 
-        public static string Challenge()
+        // The client's side: true when logged in, false when the key is wrong or missing
+        public static bool Login(StreamReader reader, StreamWriter writer, int tea, string keys)
+        {
+            string line = reader.ReadLine();
+            if (line == "READY") return true;
+            if (line == null || !line.StartsWith("TEA ")) throw new IOException("no answer to the login");
+            uint[] key = ParseKey(keys);
+            if (tea != 1 || key == null) return false;
+            writer.WriteLine("AUTH " + Encrypt(line.Substring(4), key));
+            return reader.ReadLine() == "READY";
+        }
+
+        // The device's side: true when the client may go on
+        public static bool Answer(StreamReader reader, StreamWriter writer, uint[] key)
+        {
+            if (key == null)
+            {
+                writer.WriteLine("READY");
+                return true;
+            }
+            string challenge = Challenge();
+            writer.WriteLine("TEA " + challenge);
+            bool passed = reader.ReadLine() == "AUTH " + Encrypt(challenge, key);
+            writer.WriteLine(passed ? "READY" : "DENIED");
+            return passed;
+        }
+
+        private static string Challenge()
         {
             var random = new Random();
             return ((uint)random.Next()).ToString("X8") + " " + ((uint)random.Next()).ToString("X8");

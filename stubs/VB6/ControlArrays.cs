@@ -90,8 +90,14 @@ namespace Microsoft.VisualBasic.Compatibility.VB6
         // Shows the form, modal (1) over the owner or modeless (0)
         public static void ShowForm(Form Form, int Modal, Form ParentForm)
         {
-            if (Modal == 1) Form.ShowDialog(ParentForm);
-            else Form.Show(ParentForm);
+            if (Modal != 1)
+            {
+                Form.Show(ParentForm);
+                return;
+            }
+            Form.ShowDialog(ParentForm);
+            // Mono leaves the owner disabled when the dialog ends by hiding itself
+            if (ParentForm != null) ParentForm.Enabled = true;
         }
     }
 }

@@ -86,7 +86,7 @@ namespace DeviceStandIn
             }
             if (verb == "serial")
             {
-                Push("DATA " + BitConverter.ToString(Encoding.UTF8.GetBytes(argument)).Replace("-", ""));
+                Push("DATA " + ComStandIn.Hex.Encode(Encoding.UTF8.GetBytes(argument)));
                 return "serial sent";
             }
             return null;
@@ -96,7 +96,7 @@ namespace DeviceStandIn
         {
             var reader = new StreamReader(client.GetStream(), Encoding.UTF8);
             var writer = new StreamWriter(client.GetStream(), new UTF8Encoding(false)) { AutoFlush = true, NewLine = "\n" };
-            if (!Login(reader, writer, Key)) return;
+            if (!ComStandIn.Tea.Answer(reader, writer, Key)) return;
             lock (clients) clients.Add(writer);
             try
             {
@@ -135,21 +135,6 @@ namespace DeviceStandIn
             {
                 lock (clients) clients.Remove(writer);
             }
-        }
-
-        // The TEA login when the device has a key; true when the client may go on
-        public static bool Login(StreamReader reader, StreamWriter writer, uint[] key)
-        {
-            if (key == null)
-            {
-                writer.WriteLine("READY");
-                return true;
-            }
-            string challenge = ComStandIn.Tea.Challenge();
-            writer.WriteLine("TEA " + challenge);
-            bool passed = reader.ReadLine() == "AUTH " + ComStandIn.Tea.Encrypt(challenge, key);
-            writer.WriteLine(passed ? "READY" : "DENIED");
-            return passed;
         }
     }
 }

@@ -1,7 +1,7 @@
 // Device stand-in's start: options, the ports it prints, and the commands it takes on its standard input.
 //   options:  --udp N (UDP search port, default 9801)  --io N (I/O module, default 9100)
 //             --setup N (I/O module's TCP setup port, default 9999)
-//             --key K (the I/O module and buffer device require a TEA login with this key)
+//             --key K (the I/O module and the buffer device require a TEA login with this key)
 //             --buffer N (buffer device, default 9200)  --http N (sensor monitor, default 8080)
 //             a port of 0 takes a free one.
 //   commands: one a line on standard input, passed to every device (see each device's file).
@@ -19,7 +19,7 @@ namespace DeviceStandIn
             uint[] key = options.ContainsKey("--key") ? ComStandIn.Tea.ParseKey(options["--key"]) : null;
             var devices = new Devices(int.Parse(options["--udp"]),
                 new IoModule { Port = int.Parse(options["--io"]), SetupPort = int.Parse(options["--setup"]), Key = key, Tea = key == null ? 0 : 1 },
-                new BufferDevice { Port = int.Parse(options["--buffer"]) },
+                new BufferDevice { Port = int.Parse(options["--buffer"]), Key = key, Tea = key == null ? 0 : 1 },
                 new SensorMonitor { Port = int.Parse(options["--http"]) });
             devices.Start();
             return devices;
