@@ -75,28 +75,28 @@ Friend Class FormMain
             ' Type and group are read only at open time. While the device is open these radios are
             ' disabled, so the filters cannot drift from what PosLog was opened with.
             If TypeRadioGroup(0).Checked Then
-				PosLog.RecType = PosDamAx.PosLogTypeT.postypeall
+				PosLog.RecType = PosDamAx.PosLogRecTypeT.postypeall
             End If
             If TypeRadioGroup(1).Checked Then
-				PosLog.RecType = PosDamAx.PosLogTypeT.postypenormal
+				PosLog.RecType = PosDamAx.PosLogRecTypeT.postypenormal
             End If
             If TypeRadioGroup(2).Checked Then
-				PosLog.RecType = PosDamAx.PosLogTypeT.postypealarm
+				PosLog.RecType = PosDamAx.PosLogRecTypeT.postypealarm
             End If
             If GroupRadioGroup(0).Checked Then
-				PosLog.RecGroup = PosDamAx.PosLogGroupT.posgroupall
+				PosLog.RecGroup = PosDamAx.PosLogRecGroupT.posgroupall
             End If
             If GroupRadioGroup(1).Checked Then
-				PosLog.RecGroup = PosDamAx.PosLogGroupT.posgroupsens
+				PosLog.RecGroup = PosDamAx.PosLogRecGroupT.posgroupsens
             End If
             If GroupRadioGroup(2).Checked Then
-				PosLog.RecGroup = PosDamAx.PosLogGroupT.posgroupbin
+				PosLog.RecGroup = PosDamAx.PosLogRecGroupT.posgroupbin
             End If
             If GroupRadioGroup(3).Checked Then
-				PosLog.RecGroup = PosDamAx.PosLogGroupT.posgroupin
+				PosLog.RecGroup = PosDamAx.PosLogRecGroupT.posgroupin
             End If
             If GroupRadioGroup(4).Checked Then
-				PosLog.RecGroup = PosDamAx.PosLogGroupT.posgroupout
+				PosLog.RecGroup = PosDamAx.PosLogRecGroupT.posgroupout
             End If
             ' Open only starts the request; the form changes state when OnStatus reports posopened
             ' or posclosed.
@@ -215,6 +215,7 @@ Friend Class FormMain
         ' FilenameEdit is disabled while open, so the target path is the one shown when the device
         ' was opened.
         Call SaveToFile(ACsv)
+        Call PrintToLogList(ACsv)
         StatusBar.Text = "Done"
         UpdateButtons(True)
     End Sub

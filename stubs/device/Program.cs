@@ -2,6 +2,7 @@
 //   options:  --udp N (UDP search port, default 9801)  --io N (I/O module, default 9100)
 //             --setup N (I/O module's TCP setup port, default 9999)
 //             --key K (the I/O module and the buffer device require a TEA login with this key)
+//             --user U --password P (the sensor monitor requires them)
 //             --buffer N (buffer device, default 9200)  --http N (sensor monitor, default 8080)
 //             a port of 0 takes a free one.
 //   commands: one a line on standard input, passed to every device (see each device's file).
@@ -14,13 +15,13 @@ namespace DeviceStandIn
     {
         public static Devices Start(params string[] args)
         {
-            var options = new Dictionary<string, string> { { "--udp", "9801" }, { "--io", "9100" }, { "--setup", "9999" }, { "--buffer", "9200" }, { "--http", "8080" } };
+            var options = new Dictionary<string, string> { { "--udp", "9801" }, { "--io", "9100" }, { "--setup", "9999" }, { "--buffer", "9200" }, { "--http", "8080" }, { "--user", "" }, { "--password", "" } };
             for (int i = 0; i + 1 < args.Length; i += 2) options[args[i]] = args[i + 1];
             uint[] key = options.ContainsKey("--key") ? ComStandIn.Tea.ParseKey(options["--key"]) : null;
             var devices = new Devices(int.Parse(options["--udp"]),
                 new IoModule { Port = int.Parse(options["--io"]), SetupPort = int.Parse(options["--setup"]), Key = key, Tea = key == null ? 0 : 1 },
                 new BufferDevice { Port = int.Parse(options["--buffer"]), Key = key, Tea = key == null ? 0 : 1 },
-                new SensorMonitor { Port = int.Parse(options["--http"]) });
+                new SensorMonitor { Port = int.Parse(options["--http"]), User = options["--user"], Password = options["--password"] });
             devices.Start();
             return devices;
         }
