@@ -106,7 +106,7 @@ Public Class FormMainTests
     Public Sub ServerReceivesWhatTheDevicePushes()
         StartWithData()
         Mode(0)
-        Form.ServerCheckBox.Checked = True
+        Form.ServerCheckBox.CheckState = Windows.Forms.CheckState.Checked
         Dim listener = New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         listener.Start()
         Form.PortEdit.Text = CStr(CType(listener.LocalEndpoint, Net.IPEndPoint).Port)
@@ -126,7 +126,7 @@ Public Class FormMainTests
         StartWithData("--key", "01020304:05060708:090A0B0C:0D0E0F11")
         SearchAndPick()
         Mode(0)
-        Form.TeaCheckBox.Checked = True
+        Form.TeaCheckBox.CheckState = Windows.Forms.CheckState.Checked
         Click(Form.GetButton, "Error: Authorization failed")
         Form.KeysEdit.Text = "01020304:05060708:090A0B0C:0D0E0F11"
         Click(Form.GetButton, "Download data was sufccessful")

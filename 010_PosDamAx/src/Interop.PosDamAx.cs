@@ -52,6 +52,8 @@ namespace PosDamAx
     FAMILY_STE = 3,
     
     FAMILY_PWR = 4,
+    
+    SensVirtual = 5,
   }
   
   [Guid("32187452-D5D3-4D39-BB6C-7E8475D2A70B")]

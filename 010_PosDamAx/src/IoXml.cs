@@ -36,3 +36,22 @@ public enum IoXmlErrorT
     OpcxErrSetName = 5,
     OpcxErrSetCalib = 6,
 }
+
+/// <summary>
+/// Coclass interface of the XML values component: IIoXml with its connection properties and the
+/// IIoXmlEvents events. New on it creates IoXmlClass.
+/// </summary>
+[ComImport, Guid("35CFADB1-8B33-4FC1-8294-5A56FB638233"), CoClass(typeof(IoXmlClass))]
+public interface IoXml : IIoXml
+{
+    string IP { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+    int Port { get; set; }
+    string Username { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+    string Password { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+    int OldVerSupport { get; set; }
+
+    event IIoXmlEvents_OnStatusEventHandler OnStatus;
+    event IIoXmlEvents_OnValuesXmlEventHandler OnValuesXml;
+    event IIoXmlEvents_OnSetupXmlEventHandler OnSetupXml;
+    event IIoXmlEvents_OnErrorEventHandler OnError;
+}

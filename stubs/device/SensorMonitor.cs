@@ -11,12 +11,19 @@
 //                                     T: 0 all, 1 normal, 2 alarm; G: 0 all, 1 sensors, 2 binaries,
 //                                     3 inputs, 4 outputs
 //   GET /log/delete?ids=1,2           deletes those records      GET /log/deleteall   deletes them all
+//   GET /values.xml, GET /setup.xml   its sensors: <sensors device mac ip port> holding a <sensor> each
+//                                     with attributes Id, Name, SensType, Units, Value, State, Counter,
+//                                     Time and, in the setup only, Min, Max, Hyst, Calib, Alarm, Mode
+//                                     (enums as the numbers of the interop's Xml*T types)
+//   GET /set?id=N&output=V | &min=A&max=B | &name=S | &calib=C   changes sensor N
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Net.Sockets;
 using System.Text;
+using System.Xml.Linq;
 
 namespace DeviceStandIn
 {
@@ -31,6 +38,25 @@ namespace DeviceStandIn
         }
 
         public readonly List<Record> Log = new List<Record>();
+
+        public class Sensor
+        {
+            public int Id, SensType, Units, Counter, Alarm, Mode;
+            public string Name;
+            public double Value, Min, Max, Hyst, Calib;
+        }
+
+        // Two temperatures, a humidity, two binary inputs and two relay outputs
+        public readonly List<Sensor> Sensors = new List<Sensor>
+        {
+            new Sensor { Id = 1, Name = "Temperature 1", SensType = 0, Units = 0, Value = 21.5, Min = 10, Max = 30, Hyst = 0.5 },
+            new Sensor { Id = 2, Name = "Temperature 2", SensType = 0, Units = 0, Value = 22, Min = 10, Max = 30, Hyst = 0.5 },
+            new Sensor { Id = 3, Name = "Humidity", SensType = 0, Units = 3, Value = 45, Min = 20, Max = 80, Hyst = 1 },
+            new Sensor { Id = 4, Name = "Input 1", SensType = 2, Units = 6, Value = 0, Alarm = 1 },
+            new Sensor { Id = 5, Name = "Input 2", SensType = 2, Units = 6, Value = 1, Counter = 3 },
+            new Sensor { Id = 6, Name = "Relay 1", SensType = 4, Units = 6, Value = 0 },
+            new Sensor { Id = 7, Name = "Relay 2", SensType = 4, Units = 6, Value = 1 },
+        };
 
         public SensorMonitor()
         {
@@ -76,6 +102,31 @@ namespace DeviceStandIn
             writer.Write((byte)value.Length);
             writer.Write(value);
             return data.ToArray();
+        }
+
+        private string Xml(bool setup)
+        {
+            var document = new XElement("sensors", new XAttribute("device", Name), new XAttribute("mac", MAC),
+                new XAttribute("ip", IP), new XAttribute("port", Port));
+            foreach (Sensor sensor in Sensors)
+            {
+                double value = sensor.Value + sensor.Calib;
+                bool analog = sensor.SensType == 0;
+                var element = new XElement("sensor", new XAttribute("Id", sensor.Id), new XAttribute("Name", sensor.Name),
+                    new XAttribute("SensType", sensor.SensType), new XAttribute("Units", sensor.Units), new XAttribute("Value", value),
+                    new XAttribute("State", analog && (value < sensor.Min || value > sensor.Max) ? 1 : 0),
+                    new XAttribute("Counter", sensor.Counter), new XAttribute("Time", 1765800000));
+                if (setup)
+                    element.Add(new XAttribute("Min", sensor.Min), new XAttribute("Max", sensor.Max), new XAttribute("Hyst", sensor.Hyst),
+                        new XAttribute("Calib", sensor.Calib), new XAttribute("Alarm", sensor.Alarm), new XAttribute("Mode", sensor.Mode));
+                document.Add(element);
+            }
+            return document.ToString();
+        }
+
+        private static double Number(string text)
+        {
+            return double.Parse(text, CultureInfo.InvariantCulture);
         }
 
         protected override void Serve(TcpClient client)
@@ -124,6 +175,18 @@ namespace DeviceStandIn
                 case "/log/deleteall":
                     Log.Clear();
                     return Encoding.UTF8.GetBytes("records 0");
+                case "/values.xml":
+                case "/setup.xml":
+                    return Encoding.UTF8.GetBytes(Xml(path == "/setup.xml"));
+                case "/set":
+                    Sensor sensor = Sensors.Find(s => s.Id.ToString() == query["id"]);
+                    if (sensor == null) break;
+                    if (query.ContainsKey("output")) sensor.Value = Number(query["output"]) != 0 ? 1 : 0;
+                    if (query.ContainsKey("min")) sensor.Min = Number(query["min"]);
+                    if (query.ContainsKey("max")) sensor.Max = Number(query["max"]);
+                    if (query.ContainsKey("name")) sensor.Name = query["name"];
+                    if (query.ContainsKey("calib")) sensor.Calib = Number(query["calib"]);
+                    return Encoding.UTF8.GetBytes("set");
             }
             code = 404;
             return Encoding.UTF8.GetBytes("no such page");
