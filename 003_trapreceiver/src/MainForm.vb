@@ -104,11 +104,11 @@ Friend Class MainForm
         ' Any other unit leaves UnitS as Nothing, which concatenates as an empty string, so the
         ' value is listed without a unit.
         Select Case AUnit
-            Case SnmpTrapsUnitT.SnmpTrapsUnitC
+            Case SnmpTrapsUnitT.SNMPTRAPS_UNIT_CELSIUS
                 UnitS = "°C"
-            Case SnmpTrapsUnitT.SnmpTrapsUnitF
+            Case SnmpTrapsUnitT.SNMPTRAPS_UNIT_FAHRENHEIT
                 UnitS = "°F"
-            Case SnmpTrapsUnitT.SnmpTrapsUnitK
+            Case SnmpTrapsUnitT.SNMPTRAPS_UNIT_KELVIN
                 UnitS = "K"
         End Select
 

@@ -2,6 +2,23 @@ using System.Runtime.InteropServices;
 
 namespace PosDamAx;
 
+/// <summary>
+/// Coclass interface of the trap receiver: ISnmpTraps with its port and MIB folder and the
+/// ISnmpTrapsEvents events. New on it creates SnmpTrapsClass.
+/// </summary>
+[ComImport, Guid("E0909AF4-B24B-4D47-ADD9-ACABE43E327F"), CoClass(typeof(SnmpTrapsClass))]
+public interface SnmpTraps : ISnmpTraps
+{
+    int Port { get; set; }
+    string MibsDir { [return: MarshalAs(UnmanagedType.BStr)] get; [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+
+    event ISnmpTrapsEvents_OnInputEventHandler OnInput;
+    event ISnmpTrapsEvents_OnAlarmEventHandler OnAlarm;
+    event ISnmpTrapsEvents_OnSensorEventHandler OnSensor;
+    event ISnmpTrapsEvents_OnAgentEventHandler OnAgent;
+    event ISnmpTrapsEvents_OnStatusEventHandler OnStatus;
+}
+
 [Guid("290CF696-0618-4DF1-A402-B0E2F3E8FE89")]
 public enum SnmpTrapsStatusT
 {

@@ -159,6 +159,13 @@ namespace DeviceStandIn
             int space = line.IndexOf(' ');
             string verb = space < 0 ? line : line.Substring(0, space);
             string argument = space < 0 ? "" : line.Substring(space + 1);
+            if (verb == "traps")
+            {
+                string[] address = argument.Split(':');
+                Traps.Target = new IPEndPoint(IPAddress.Parse(address[0]), int.Parse(address[1]));
+                Traps.Send(0, 0);
+                return "traps to " + Traps.Target;
+            }
             var done = new List<string>();
             lock (All)
                 foreach (Device device in All)

@@ -10,7 +10,7 @@
 //                                     (baud rate, data size, parity, handshake, stop bits as indexes)
 //   DATA hex                          bytes for the serial port, which echoes them as DATA hex
 // and on its own: INPUT-CHANGE n when its inputs change, DATA hex when its serial port receives.
-// Commands: "in N" sets the inputs; "serial TEXT" makes the serial port receive TEXT.
+// Commands: "in N" sets the inputs (and sends input traps); "serial TEXT" makes the serial port receive TEXT.
 //
 // While its TCP setup flag is on it also listens on its TCP setup port (option --setup, default 9999),
 // holding each connection until the client closes it.
@@ -80,8 +80,15 @@ namespace DeviceStandIn
         {
             if (verb == "in")
             {
-                lock (clients) Inputs = int.Parse(argument) & 0xFFF;
+                int changed;
+                lock (clients)
+                {
+                    changed = Inputs ^ int.Parse(argument) & 0xFFF;
+                    Inputs ^= changed;
+                }
                 Push("INPUT-CHANGE " + Inputs);
+                for (int i = 0; i < 12; i++)
+                    if ((changed >> i & 1) == 1) Traps.Send(6, 1, "Input " + (i + 1), i + 1, Inputs >> i & 1, 0, Name, MAC);
                 return "inputs " + Inputs;
             }
             if (verb == "serial")

@@ -3,6 +3,7 @@
 //             --setup N (I/O module's TCP setup port, default 9999)
 //             --key K (the I/O module and the buffer device require a TEA login with this key)
 //             --user U --password P (the sensor monitor requires them)
+//             --traps HOST:PORT (where the SNMP traps go)
 //             --buffer N (buffer device, default 9200)  --http N (sensor monitor, default 8080)
 //             a port of 0 takes a free one.
 //   commands: one a line on standard input, passed to every device (see each device's file).
@@ -23,6 +24,7 @@ namespace DeviceStandIn
                 new BufferDevice { Port = int.Parse(options["--buffer"]), Key = key, Tea = key == null ? 0 : 1 },
                 new SensorMonitor { Port = int.Parse(options["--http"]), User = options["--user"], Password = options["--password"] });
             devices.Start();
+            if (options.ContainsKey("--traps")) devices.Command("traps " + options["--traps"]);
             return devices;
         }
 

@@ -16,6 +16,7 @@
 //                                     Time and, in the setup only, Min, Max, Hyst, Calib, Alarm, Mode
 //                                     (enums as the numbers of the interop's Xml*T types)
 //   GET /set?id=N&output=V | &min=A&max=B | &name=S | &calib=C   changes sensor N
+// The command "sensor ID VALUE" changes a sensor's value and sends a sensor trap.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -102,6 +103,22 @@ namespace DeviceStandIn
             writer.Write((byte)value.Length);
             writer.Write(value);
             return data.ToArray();
+        }
+
+        public override string Command(string verb, string argument)
+        {
+            if (verb != "sensor") return null;
+            string[] words = argument.Split(' ');
+            Sensor sensor;
+            lock (Log)
+            {
+                sensor = Sensors.Find(s => s.Id.ToString() == words[0]);
+                sensor.Value = Number(words[1]);
+            }
+            double value = sensor.Value + sensor.Calib;
+            int unit = sensor.Units <= 5 ? sensor.Units : sensor.Units == 6 ? 8 : 9;
+            Traps.Send(6, 2, sensor.Name, sensor.Id, sensor.Id, (int)Math.Round(value * 10), unit, value < sensor.Min || value > sensor.Max ? 1 : 0, Name, MAC);
+            return sensor.Name + " " + value;
         }
 
         private string Xml(bool setup)
