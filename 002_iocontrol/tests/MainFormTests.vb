@@ -100,6 +100,9 @@ Public Class MainFormTests
         Devices.Command("in 3")
         WaitFor(Function() Form.StatusLabel.Text = "Change input")
         Assert.Equal(3, Checked(Form.InCheckBox))
+        ' 008 reads 12 inputs (InCount 1), 002 the first 8
+        Devices.Command("in 2049")
+        WaitFor(Function() Checked(Form.InCheckBox) = (2049 And (1 << Form.InCheckBox.Count) - 1))
     End Sub
 
     <Fact>
