@@ -44,12 +44,13 @@ namespace ComStandIn
             lock (sinks) sinks.Remove(dwCookie);
         }
 
-        // Unadvises the first sink that matches: what the stand-ins' event remove accessors do
-        public void Unadvise(Func<object, bool> match)
+        // Unadvises the first sink helper whose delegate field holds the value: what the stand-ins'
+        // event remove accessors do
+        public void Unadvise<T>(Func<T, Delegate> field, Delegate value)
         {
             lock (sinks)
                 foreach (var sink in sinks)
-                    if (match(sink.Value))
+                    if (sink.Value is T && Equals(field((T)sink.Value), value))
                     {
                         sinks.Remove(sink.Key);
                         return;

@@ -40,39 +40,34 @@ namespace IoNvtAx
             events.Advise(sink, out sink.m_dwCookie);
         }
 
-        private void Unadvise(Func<IPsDowlEvents_SinkHelper, Delegate> field, Delegate value)
-        {
-            events.Unadvise(sink => Equals(field((IPsDowlEvents_SinkHelper)sink), value));
-        }
-
         public event IPsDowlEvents_OnStatusEventHandler OnStatus
         {
             add { Advise(new IPsDowlEvents_SinkHelper { m_OnStatusDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnStatusDelegate, value); }
+            remove { events.Unadvise<IPsDowlEvents_SinkHelper>(sink => sink.m_OnStatusDelegate, value); }
         }
 
         public event IPsDowlEvents_OnReceiveEventHandler OnReceive
         {
             add { Advise(new IPsDowlEvents_SinkHelper { m_OnReceiveDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnReceiveDelegate, value); }
+            remove { events.Unadvise<IPsDowlEvents_SinkHelper>(sink => sink.m_OnReceiveDelegate, value); }
         }
 
         public event IPsDowlEvents_OnAutoDetectEventHandler OnAutoDetect
         {
             add { Advise(new IPsDowlEvents_SinkHelper { m_OnAutoDetectDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnAutoDetectDelegate, value); }
+            remove { events.Unadvise<IPsDowlEvents_SinkHelper>(sink => sink.m_OnAutoDetectDelegate, value); }
         }
 
         public event IPsDowlEvents_OnDisconnectEventHandler OnDisconnect
         {
             add { Advise(new IPsDowlEvents_SinkHelper { m_OnDisconnectDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnDisconnectDelegate, value); }
+            remove { events.Unadvise<IPsDowlEvents_SinkHelper>(sink => sink.m_OnDisconnectDelegate, value); }
         }
 
         public event IPsDowlEvents_OnErrorEventHandler OnError
         {
             add { Advise(new IPsDowlEvents_SinkHelper { m_OnErrorDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnErrorDelegate, value); }
+            remove { events.Unadvise<IPsDowlEvents_SinkHelper>(sink => sink.m_OnErrorDelegate, value); }
         }
 
         public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum)

@@ -43,33 +43,28 @@ namespace PosDamAx
             events.Advise(sink, out sink.m_dwCookie);
         }
 
-        private void Unadvise(Func<IIoXmlEvents_SinkHelper, Delegate> field, Delegate value)
-        {
-            events.Unadvise(sink => Equals(field((IIoXmlEvents_SinkHelper)sink), value));
-        }
-
         public event IIoXmlEvents_OnStatusEventHandler OnStatus
         {
             add { Advise(new IIoXmlEvents_SinkHelper { m_OnStatusDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnStatusDelegate, value); }
+            remove { events.Unadvise<IIoXmlEvents_SinkHelper>(sink => sink.m_OnStatusDelegate, value); }
         }
 
         public event IIoXmlEvents_OnValuesXmlEventHandler OnValuesXml
         {
             add { Advise(new IIoXmlEvents_SinkHelper { m_OnValuesXmlDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnValuesXmlDelegate, value); }
+            remove { events.Unadvise<IIoXmlEvents_SinkHelper>(sink => sink.m_OnValuesXmlDelegate, value); }
         }
 
         public event IIoXmlEvents_OnSetupXmlEventHandler OnSetupXml
         {
             add { Advise(new IIoXmlEvents_SinkHelper { m_OnSetupXmlDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnSetupXmlDelegate, value); }
+            remove { events.Unadvise<IIoXmlEvents_SinkHelper>(sink => sink.m_OnSetupXmlDelegate, value); }
         }
 
         public event IIoXmlEvents_OnErrorEventHandler OnError
         {
             add { Advise(new IIoXmlEvents_SinkHelper { m_OnErrorDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnErrorDelegate, value); }
+            remove { events.Unadvise<IIoXmlEvents_SinkHelper>(sink => sink.m_OnErrorDelegate, value); }
         }
 
         public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum)

@@ -42,39 +42,34 @@ namespace PosDamAx
             events.Advise(sink, out sink.m_dwCookie);
         }
 
-        private void Unadvise(Func<IPosLogEvents_SinkHelper, Delegate> field, Delegate value)
-        {
-            events.Unadvise(sink => Equals(field((IPosLogEvents_SinkHelper)sink), value));
-        }
-
         public event IPosLogEvents_OnStatusEventHandler OnStatus
         {
             add { Advise(new IPosLogEvents_SinkHelper { m_OnStatusDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnStatusDelegate, value); }
+            remove { events.Unadvise<IPosLogEvents_SinkHelper>(sink => sink.m_OnStatusDelegate, value); }
         }
 
         public event IPosLogEvents_OnReadEventHandler OnRead
         {
             add { Advise(new IPosLogEvents_SinkHelper { m_OnReadDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnReadDelegate, value); }
+            remove { events.Unadvise<IPosLogEvents_SinkHelper>(sink => sink.m_OnReadDelegate, value); }
         }
 
         public event IPosLogEvents_OnDownloadEventHandler OnDownload
         {
             add { Advise(new IPosLogEvents_SinkHelper { m_OnDownloadDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnDownloadDelegate, value); }
+            remove { events.Unadvise<IPosLogEvents_SinkHelper>(sink => sink.m_OnDownloadDelegate, value); }
         }
 
         public event IPosLogEvents_OnDeleteEventHandler OnDelete
         {
             add { Advise(new IPosLogEvents_SinkHelper { m_OnDeleteDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnDeleteDelegate, value); }
+            remove { events.Unadvise<IPosLogEvents_SinkHelper>(sink => sink.m_OnDeleteDelegate, value); }
         }
 
         public event IPosLogEvents_OnErrorEventHandler OnError
         {
             add { Advise(new IPosLogEvents_SinkHelper { m_OnErrorDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnErrorDelegate, value); }
+            remove { events.Unadvise<IPosLogEvents_SinkHelper>(sink => sink.m_OnErrorDelegate, value); }
         }
 
         public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum)

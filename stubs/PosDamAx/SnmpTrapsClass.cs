@@ -43,39 +43,34 @@ namespace PosDamAx
             events.Advise(sink, out sink.m_dwCookie);
         }
 
-        private void Unadvise(Func<ISnmpTrapsEvents_SinkHelper, Delegate> field, Delegate value)
-        {
-            events.Unadvise(sink => Equals(field((ISnmpTrapsEvents_SinkHelper)sink), value));
-        }
-
         public event ISnmpTrapsEvents_OnInputEventHandler OnInput
         {
             add { Advise(new ISnmpTrapsEvents_SinkHelper { m_OnInputDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnInputDelegate, value); }
+            remove { events.Unadvise<ISnmpTrapsEvents_SinkHelper>(sink => sink.m_OnInputDelegate, value); }
         }
 
         public event ISnmpTrapsEvents_OnAlarmEventHandler OnAlarm
         {
             add { Advise(new ISnmpTrapsEvents_SinkHelper { m_OnAlarmDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnAlarmDelegate, value); }
+            remove { events.Unadvise<ISnmpTrapsEvents_SinkHelper>(sink => sink.m_OnAlarmDelegate, value); }
         }
 
         public event ISnmpTrapsEvents_OnSensorEventHandler OnSensor
         {
             add { Advise(new ISnmpTrapsEvents_SinkHelper { m_OnSensorDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnSensorDelegate, value); }
+            remove { events.Unadvise<ISnmpTrapsEvents_SinkHelper>(sink => sink.m_OnSensorDelegate, value); }
         }
 
         public event ISnmpTrapsEvents_OnAgentEventHandler OnAgent
         {
             add { Advise(new ISnmpTrapsEvents_SinkHelper { m_OnAgentDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnAgentDelegate, value); }
+            remove { events.Unadvise<ISnmpTrapsEvents_SinkHelper>(sink => sink.m_OnAgentDelegate, value); }
         }
 
         public event ISnmpTrapsEvents_OnStatusEventHandler OnStatus
         {
             add { Advise(new ISnmpTrapsEvents_SinkHelper { m_OnStatusDelegate = value }); }
-            remove { Unadvise(sink => sink.m_OnStatusDelegate, value); }
+            remove { events.Unadvise<ISnmpTrapsEvents_SinkHelper>(sink => sink.m_OnStatusDelegate, value); }
         }
 
         public void EnumConnectionPoints(out IEnumConnectionPoints ppEnum)
