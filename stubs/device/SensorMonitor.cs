@@ -12,8 +12,8 @@
 //                                     3 inputs, 4 outputs
 //   GET /log/delete?ids=1,2           deletes those records      GET /log/deleteall   deletes them all
 //   GET /values.xml, GET /setup.xml   its sensors: <sensors device mac ip port> holding a <sensor> each
-//                                     with attributes Id, Name, SensType, Units, Value, State, Counter,
-//                                     Time and, in the setup only, Min, Max, Hyst, Calib, Alarm, Mode
+//                                     with attributes Id, Name, SensType, Units, Value, Min, Max, Hyst,
+//                                     State, Counter, Time and, in the setup only, Calib, Alarm, Mode
 //                                     (enums as the numbers of the interop's Xml*T types)
 //   GET /set?id=N&output=V | &min=A&max=B | &name=S | &calib=C   changes sensor N
 // The command "sensor ID VALUE" changes a sensor's value and sends a sensor trap.
@@ -131,11 +131,11 @@ namespace DeviceStandIn
                 bool analog = sensor.SensType == 0;
                 var element = new XElement("sensor", new XAttribute("Id", sensor.Id), new XAttribute("Name", sensor.Name),
                     new XAttribute("SensType", sensor.SensType), new XAttribute("Units", sensor.Units), new XAttribute("Value", value),
+                    new XAttribute("Min", sensor.Min), new XAttribute("Max", sensor.Max), new XAttribute("Hyst", sensor.Hyst),
                     new XAttribute("State", analog && (value < sensor.Min || value > sensor.Max) ? 1 : 0),
                     new XAttribute("Counter", sensor.Counter), new XAttribute("Time", 1765800000));
                 if (setup)
-                    element.Add(new XAttribute("Min", sensor.Min), new XAttribute("Max", sensor.Max), new XAttribute("Hyst", sensor.Hyst),
-                        new XAttribute("Calib", sensor.Calib), new XAttribute("Alarm", sensor.Alarm), new XAttribute("Mode", sensor.Mode));
+                    element.Add(new XAttribute("Calib", sensor.Calib), new XAttribute("Alarm", sensor.Alarm), new XAttribute("Mode", sensor.Mode));
                 document.Add(element);
             }
             return document.ToString();
