@@ -56,27 +56,27 @@ Friend Class FormMain
 		ModeRadioGroup.Item(2).Enabled = (Enable)
 		PortEdit.Enabled = (Enable)
 		If PortEdit.Enabled Then
-			PortEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+			PortEdit.BackColor = System.Drawing.SystemColors.Window
 		Else
-			PortEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			PortEdit.BackColor = System.Drawing.SystemColors.Control
 		End If
 		KeysEdit.Enabled = (Enable And TeaCheckBox.CheckState)
 		If KeysEdit.Enabled Then
-			KeysEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+			KeysEdit.BackColor = System.Drawing.SystemColors.Window
 		Else
-			KeysEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			KeysEdit.BackColor = System.Drawing.SystemColors.Control
 		End If
 		FileNameEdit.Enabled = (Enable)
 		If FileNameEdit.Enabled Then
-			FileNameEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+			FileNameEdit.BackColor = System.Drawing.SystemColors.Window
 		Else
-			FileNameEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			FileNameEdit.BackColor = System.Drawing.SystemColors.Control
 		End If
 		IPEdit.Enabled = (Enable And ServerCheckBox.CheckState = System.Windows.Forms.CheckState.Unchecked)
 		If IPEdit.Enabled Then
-			IPEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+			IPEdit.BackColor = System.Drawing.SystemColors.Window
 		Else
-			IPEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+			IPEdit.BackColor = System.Drawing.SystemColors.Control
 		End If
 		NvtCheckBox.Enabled = (Enable And ModeRadioGroup.Item(0).Checked)
 		ServerCheckBox.Enabled = (Enable And (ModeRadioGroup.Item(0).Checked Or ModeRadioGroup.Item(1).Checked))
@@ -88,9 +88,9 @@ Friend Class FormMain
 			TeaCheckBox.Enabled = 0
 			KeysEdit.Enabled = (Enable)
 			If KeysEdit.Enabled Then
-				KeysEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+				KeysEdit.BackColor = System.Drawing.SystemColors.Window
 			Else
-				KeysEdit.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+				KeysEdit.BackColor = System.Drawing.SystemColors.Control
 			End If
 		End If
 		' RepBuf mode always runs with NVT off. NvtCheckBox is disabled outside Raw mode, so it
