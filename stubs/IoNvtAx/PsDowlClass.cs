@@ -257,12 +257,7 @@ namespace IoNvtAx
             }
         }
 
-        public int Read(out object AData, int ASize)
-        {
-            AData = ReadArray(ASize);
-            return ((byte[])AData).Length;
-        }
-
+        public int Read(out object AData, int ASize) { throw new NotImplementedException(); }
         public void GetLastError(ref int ASdkCode, ref int ASysCode, ref string ASdkDesc, ref string ASysDesc, int AGlobal) { throw new NotImplementedException(); }
     }
 }
