@@ -130,6 +130,14 @@ Public Class FormMainTests
         Click(Form.GetButton, "Error: Authorization failed")
         Form.KeysEdit.Text = "01020304:05060708:090A0B0C:0D0E0F11"
         Click(Form.GetButton, "Download data was sufccessful")
+        ' Autodetect logs in with the keys by itself, the TEA box greyed out and unticked
+        Form.TeaCheckBox.CheckState = Windows.Forms.CheckState.Unchecked
+        Mode(2)
+        Form.KeysEdit.Text = "01020304:05060708:090A0B0C:0D0E0F10"
+        Click(Form.GetButton, "Error: Authorization failed")
+        Form.KeysEdit.Text = "01020304:05060708:090A0B0C:0D0E0F11"
+        Click(Form.GetButton, "Download data was sufccessful")
+        Assert.Contains("Detected device configuration: RepBuf mode, NVT:  0, TEA:  1", Log())
     End Sub
 
     <Fact>

@@ -117,7 +117,8 @@ namespace IoNvtAx
         {
             if (status != PsDowlStatusT.PSDOWL_STATUS_CLOSE) return 1;
             string ip = IP, keys = TeaKeys;
-            int port = Port, tea = Tea;
+            // Autodetect finds out by itself whether the device wants a TEA login, and answers it with the keys
+            int port = Port, tea = Mode == PsDowlModeT.PSDOWL_MODE_AUTO ? 1 : Tea;
             var connection = new TcpClient();
             client = connection;
             status = PsDowlStatusT.PSDOWL_STATUS_CONNECTING;
