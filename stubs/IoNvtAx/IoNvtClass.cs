@@ -174,12 +174,13 @@ namespace IoNvtAx
         }
 
         // Sends a request; the answer starting with answer must come within timeout seconds, else error
+        // (at once when not connected)
         private int Request(string request, string answer, IoNvtErrorT error, int timeout)
         {
             var entry = new KeyValuePair<string, IoNvtErrorT>(answer, error);
             lock (pending)
             {
-                if (status != IoNvtStatusT.IONVT_STATUS_CONNECTED) return 1;
+                if (status != IoNvtStatusT.IONVT_STATUS_CONNECTED) return Send(request, error);
                 pending.Add(entry);
             }
             Timer timer = null;

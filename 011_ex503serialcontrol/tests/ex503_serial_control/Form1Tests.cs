@@ -141,5 +141,9 @@ public class Form1Tests : IDisposable
         Get<Button>("ConDisconButton").PerformClick();
         WaitFor(() => Status == "Disconnected");
         Assert.Equal("Connect", Get<Button>("ConDisconButton").Text);
+        Get<Button>("GetSerialButton").PerformClick();
+        WaitFor(() => Status == "Get settings error");
+        Get<Button>("SetSerialButton").PerformClick();
+        WaitFor(() => Status == "Set settings error");
     }
 }

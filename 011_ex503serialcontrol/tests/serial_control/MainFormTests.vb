@@ -94,6 +94,10 @@ Public Class MainFormTests
         Form.ConDisconButton.PerformClick()
         WaitFor(Function() Form.StatusLabel.Text = "Disconnected")
         Assert.Equal("Connect", Form.ConDisconButton.Text)
+        Form.GetSerialButton.PerformClick()
+        WaitFor(Function() Form.StatusLabel.Text = "Get settings error")
+        Form.SetSerialButton.PerformClick()
+        WaitFor(Function() Form.StatusLabel.Text = "Set settings error")
     End Sub
 
 End Class
