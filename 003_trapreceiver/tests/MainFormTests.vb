@@ -93,12 +93,19 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub StartOnATakenPortIsAnError()
+    Public Sub StartOnATakenOrImpossiblePortIsAnError()
         Using taken As New UdpClient(New IPEndPoint(IPAddress.Loopback, Port))
             Form.StartStopButton.PerformClick()
             WaitFor(Function() Form.StatusLabel.Text = "Receiver Error")
         End Using
         Assert.True(Form.StartStopButton.Enabled)
+        StartReceiver()
+        Form.StartStopButton.PerformClick()
+        WaitFor(Function() Form.StatusLabel.Text = "Stop")
+        Form.PortEdit.Text = "70000"
+        Form.StartStopButton.PerformClick()
+        WaitFor(Function() Form.StatusLabel.Text = "Receiver Error")
+        Form.PortEdit.Text = CStr(Port)
         StartReceiver()
     End Sub
 

@@ -100,7 +100,7 @@ namespace PosDamAx
                 socket.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, false);
                 socket.Client.Bind(new IPEndPoint(IPAddress.Loopback, Port));
             }
-            catch (SocketException)
+            catch (Exception)
             {
                 socket.Close();
                 socket = null;
