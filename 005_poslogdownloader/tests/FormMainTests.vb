@@ -39,6 +39,15 @@ Public Class FormMainTests
         WaitFor(Function() Form.StatusBar.Text = "Opened")
     End Sub
 
+    ' Closes the device and opens it again with the settings that change makes
+    Private Sub Reopen(change As Action)
+        Form.OpenCloseButton.PerformClick()
+        WaitFor(Function() Form.StatusBar.Text = "Closed")
+        change()
+        Form.OpenCloseButton.PerformClick()
+        WaitFor(Function() Form.StatusBar.Text = "Opened")
+    End Sub
+
     Private Sub GetLogfile()
         Form.StatusBar.Text = ""
         Form.GetLogfileButton.PerformClick()
@@ -84,11 +93,7 @@ Public Class FormMainTests
         Open()
         GetLogfile()
         Dim csv = Records()
-        Form.OpenCloseButton.PerformClick()
-        WaitFor(Function() Form.StatusBar.Text = "Closed")
-        Form.CsvCheckBox.Checked = False
-        Form.OpenCloseButton.PerformClick()
-        WaitFor(Function() Form.StatusBar.Text = "Opened")
+        Reopen(Sub() Form.CsvCheckBox.Checked = False)
         GetLogfile()
         Assert.Contains("Convert from BIN to CSV succesfull", Log())
         Assert.Equal(csv, Records())
@@ -103,15 +108,17 @@ Public Class FormMainTests
         GetLogfile()
         Assert.Equal(3, Records().Length)
         Assert.All(Records(), Sub(line) Assert.Contains(";Alarm;", line))
-        Form.OpenCloseButton.PerformClick()
-        WaitFor(Function() Form.StatusBar.Text = "Closed")
-        Form.TypeRadioGroup(0).Checked = True
-        Form.GroupRadioGroup(3).Checked = True
-        Form.OpenCloseButton.PerformClick()
-        WaitFor(Function() Form.StatusBar.Text = "Opened")
+        Reopen(Sub()
+                   Form.TypeRadioGroup(0).Checked = True
+                   Form.GroupRadioGroup(3).Checked = True
+               End Sub)
         GetLogfile()
         Assert.Equal(2, Records().Length)
         Assert.All(Records(), Sub(line) Assert.Contains(";Input;", line))
+        Reopen(Sub() Form.GroupRadioGroup(2).Checked = True)
+        GetLogfile()
+        Assert.Equal(4, Records().Length)
+        Assert.All(Records(), Sub(line) Assert.DoesNotContain(";Sensor;", line))
     End Sub
 
     <Fact>
@@ -121,6 +128,8 @@ Public Class FormMainTests
         Form.TypeRadioGroup(2).Checked = True
         Open()
         GetLogfile()
+        ' Delete takes the records of the last download, whatever the CSV box says now
+        Reopen(Sub() Form.CsvCheckBox.Checked = False)
         Form.DeleteButton.PerformClick()
         WaitFor(Function() Log().Contains("Delete done"))
         Assert.Equal(5, Device(Of SensorMonitor)().Log.Count)

@@ -19,6 +19,7 @@ namespace PosDamAx
         private PosLogStatusT status = PosLogStatusT.posclose;
         private string lastError = "";
         private byte[] downloaded = new byte[0];
+        private List<string> downloadedRecords = new List<string>();
         private List<string> lines = new List<string>();
         private int nextLine;
 
@@ -170,6 +171,7 @@ namespace PosDamAx
                 events.Post(() =>
                 {
                     downloaded = log;
+                    downloadedRecords = records;
                     lines = csv == 1 ? records : new List<string>();
                     nextLine = 0;
                     status = PosLogStatusT.posopen;
@@ -246,7 +248,7 @@ namespace PosDamAx
 
         public int Delete()
         {
-            string ids = string.Join(",", (Csv == 1 ? CsvLines(downloaded) : BinToCsv(downloaded)).Select(line => line.Split(';')[0]));
+            string ids = string.Join(",", downloadedRecords.Select(line => line.Split(';')[0]));
             return Start(PosLogStatusT.posdel, PosLogErrorT.poserrdel, () =>
             {
                 Request("/log/delete?ids=" + ids);

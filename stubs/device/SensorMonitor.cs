@@ -79,7 +79,7 @@ namespace DeviceStandIn
         private static bool Fits(Record record, int type, int group)
         {
             bool typeFits = type == 0 || record.Type == type - 1;
-            bool groupFits = group == 0 || (group == 1 && record.Group == 1) || (group == 2 && record.Group > 1) || record.Group == group - 1;
+            bool groupFits = group == 0 || (group == 1 && record.Group == 1) || (group == 2 && record.Group > 1) || (group > 2 && record.Group == group - 1);
             return typeFits && groupFits;
         }
 
