@@ -14,7 +14,9 @@ Friend Class MainForm
 	
 	' Handles the Form Closed event
 	Private Sub MainForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-		' Clearing the WithEvents field detaches the OnStatus handler.
+		' Closing ends the connection that Read opened; clearing the WithEvents field detaches the
+		' OnStatus handler.
+		Tcps.Close()
 		Tcps = Nothing
 	End Sub
 	
@@ -28,6 +30,6 @@ Friend Class MainForm
 	
 	' Handles the Tcps.OnStatus event
 	Private Sub Tcps_OnStatus(ByVal AStatus As IoNvtAx.TcpsStatusEventT) Handles Tcps.OnStatus
-		StatusLabel.Text = "Open"
+		If AStatus = IoNvtAx.TcpsStatusEventT.TCPS_STATUS_EVENT_OPEN Then StatusLabel.Text = "Open"
 	End Sub
 End Class
