@@ -3,6 +3,8 @@ Friend Class MainForm
 
 	Private WithEvents UdpSetup As UdpsAx.Udps
 	Private WithEvents IoNvt As IoNvtAx.IoNvt
+	' The device index of each list entry
+	Private DeviceIndexes As New List(Of Short)
 	
 	<System.STAThread()> Public Shared Sub Main()
 		System.Windows.Forms.Application.Run(My.Forms.MainForm)
@@ -29,9 +31,7 @@ Friend Class MainForm
 	End Sub
 	
 	Private Sub ModulesListBox_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ModulesListBox.SelectedIndexChanged
-		' The list position is used as the device index, so list entries must be added in device
-		' order.
-		Dim Index As Short = ModulesListBox.SelectedIndex
+		Dim Index As Short = If(ModulesListBox.SelectedIndex < 0, -1, DeviceIndexes(ModulesListBox.SelectedIndex))
         ' GetDevice returns -1 for a device it cannot supply; the fields below are read after that
         ' call.
         If Index >= 0 And UdpSetup.GetDevice(Index) <> -1 Then
@@ -57,9 +57,11 @@ Friend Class MainForm
 	
 	Private Sub UdpSetup_OnSearch() Handles UdpSetup.OnSearch
 		Dim i As Short
+		DeviceIndexes.Clear()
 		For i = 0 To UdpSetup.GetCount - 1
 			If UdpSetup.GetDevice(i) <> -1 Then
 				ModulesListBox.Items.Add(UdpSetup.MAC)
+				DeviceIndexes.Add(i)
 			End If
 		Next 
         SearchButton.Enabled = True
@@ -85,7 +87,7 @@ Friend Class MainForm
         ' The button text changes only in IoNvt_OnStatus and IoNvt_OnError.
         If IoNvt.GetStatus = 0 Then
             ' Check for valid IP address and port number
-            If IPEdit.Text = "" Or PortEdit.Text = "" Then
+            If IPEdit.Text = "" Or Not IsNumeric(PortEdit.Text) Then
                 Exit Sub
             End If
             ' Configure connection
@@ -128,7 +130,7 @@ Friend Class MainForm
 	End Sub
 	
     Private Sub SetOutputsButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SetOutputsButton.Click
-        ' CInt throws if the text is empty or not a number.
+        If Not IsNumeric(OutEdit.Text) Then Exit Sub
         If IoNvt.SetOutputs(CInt(OutEdit.Text), 2) = 0 Then
             StatusLabel.Text = "Setting outputs..."
         End If

@@ -106,6 +106,16 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub PortOrOutputsThatAreNoNumberDoNothing()
+        Form.IPEdit.Text = "127.0.0.1"
+        Form.PortEdit.Text = "x"
+        Form.ConDisconButton.PerformClick()
+        Form.OutEdit.Text = ""
+        Form.SetOutputsButton.PerformClick()
+        Assert.Empty(Status)
+    End Sub
+
+    <Fact>
     Public Sub DisconnectCloses()
         Connect()
         Form.ConDisconButton.PerformClick()

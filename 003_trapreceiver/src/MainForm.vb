@@ -33,8 +33,8 @@ Friend Class MainForm
 
             'If it is stopped - then start
             Case SnmpTrapsStatusT.SnmpTrapsStStopped
-                'If PortEdit empty
-                If PortEdit.Text = "" Then Exit Sub
+                'If PortEdit empty or no number
+                If Not IsNumeric(PortEdit.Text) Then Exit Sub
                 'Set port number
                 SnmpTraps.Port = PortEdit.Text
                 'Run the SNMP receiver

@@ -11,6 +11,8 @@ Friend Class MainForm
     End Sub
 
     Private WithEvents UdpSetup As Udps
+    ' The device index of each list entry
+    Private DeviceIndexes As New List(Of Short)
 
 #Region " UI handlers"
     Private Sub MainForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -74,9 +76,11 @@ Friend Class MainForm
 
         Dim find As Short
 
+        DeviceIndexes.Clear()
         For find = 0 To UdpSetup.GetCount - 1
             If UdpSetup.GetDevice(find) <> -1 Then
                 ModulesListBox.Items.Add(UdpSetup.MAC)
+                DeviceIndexes.Add(find)
             End If
         Next find
 
@@ -92,7 +96,7 @@ Friend Class MainForm
     Private Sub ModulesListBox_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ModulesListBox.SelectedIndexChanged
         Dim index As Short
 
-        index = ModulesListBox.SelectedIndex
+        index = If(ModulesListBox.SelectedIndex < 0, -1, DeviceIndexes(ModulesListBox.SelectedIndex))
         If index >= 0 And UdpSetup.GetDevice(index) <> -1 Then
 
             NameEdit.Text = UdpSetup.Name
@@ -120,9 +124,9 @@ Friend Class MainForm
     Private Sub ApplyButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ApplyButton.Click
         Dim index As Short
 
-        index = ModulesListBox.SelectedIndex
+        index = If(ModulesListBox.SelectedIndex < 0, -1, DeviceIndexes(ModulesListBox.SelectedIndex))
 
-        If UdpSetup.GetDevice(index) = 0 Then
+        If IsNumeric(PortEdit.Text) And UdpSetup.GetDevice(index) = 0 Then
 
             UdpSetup.Name = NameEdit.Text
             UdpSetup.IP = IPEdit.Text

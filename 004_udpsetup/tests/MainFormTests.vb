@@ -53,6 +53,9 @@ Public Class MainFormTests
         Dim free = CType(port.LocalEndpoint, Net.IPEndPoint).Port
         port.Stop()
         Form.NameEdit.Text = "Store 7"
+        Form.PortEdit.Text = "x"
+        Form.ApplyButton.PerformClick()
+        Assert.StartsWith("Searching DONE", Form.StatusLabel.Text)
         Form.PortEdit.Text = CStr(free)
         Form.ApplyButton.PerformClick()
         Assert.Equal("Setup running...", Form.StatusLabel.Text)

@@ -59,10 +59,8 @@ Friend Class FormMain
         ' The same button opens or closes depending on the status PosLog reports, not on its
         ' caption.
         If PosLog.GetStatus = PosDamAx.PosLogStatusT.posclose Then
-            If (IPEdit.Text = "") And (PortEdit.Text = "") Then Exit Sub
+            If (IPEdit.Text = "") Or Not IsNumeric(PortEdit.Text) Then Exit Sub
             PosLog.IP = IPEdit.Text
-            ' PortEdit must hold an integer; CInt raises an exception on empty or non-numeric
-            ' text.
             PosLog.Port = CInt(PortEdit.Text)
             PosLog.Username = UserEdit.Text
             PosLog.Password = PassEdit.Text

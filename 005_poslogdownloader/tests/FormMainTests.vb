@@ -70,6 +70,9 @@ Public Class FormMainTests
         Form.OpenCloseButton.PerformClick()
         WaitFor(Function() Form.StatusBar.Text = "Closed")
         Assert.False(Form.GetLogfileButton.Enabled)
+        Form.PortEdit.Text = ""
+        Form.OpenCloseButton.PerformClick()
+        Assert.Equal("Closed", Form.StatusBar.Text)
     End Sub
 
     <Fact>

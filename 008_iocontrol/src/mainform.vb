@@ -4,6 +4,8 @@ Friend Class MainForm
 	
 	Private WithEvents UdpSetup As UdpsAx.Udps
 	Private WithEvents IoNvt As IoNvtAx.IoNvt
+	' The device index of each list entry
+	Private DeviceIndexes As New List(Of Short)
 	
 	Private Sub MainForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		UdpSetup = New UdpsAx.Udps
@@ -24,7 +26,7 @@ Friend Class MainForm
 	
 	Private Sub ModulesListBox_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ModulesListBox.SelectedIndexChanged
         Dim lIndex As Short
-        lIndex = ModulesListBox.SelectedIndex
+        lIndex = If(ModulesListBox.SelectedIndex < 0, -1, DeviceIndexes(ModulesListBox.SelectedIndex))
         ' IP, Port and the other properties are read after GetDevice, so that call must come
         ' first.
         If ((lIndex >= 0) And Not (UdpSetup.GetDevice(lIndex) = -1)) Then
@@ -52,9 +54,11 @@ Friend Class MainForm
         Dim i As Short
         ' MAC is read only after GetDevice(i) succeeds, so entries returning -1 are left out of
         ' the list.
+        DeviceIndexes.Clear()
         For i = 0 To UdpSetup.GetCount - 1
             If Not (UdpSetup.GetDevice(i) = -1) Then
                 ModulesListBox.Items.Add(UdpSetup.MAC)
+                DeviceIndexes.Add(i)
             End If
         Next
         SearchButton.Enabled = True
@@ -79,8 +83,8 @@ Friend Class MainForm
         If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED) Then
             Dim DoExit As Boolean
 
-            ' An empty IP or port makes the click do nothing, with no status message.
-            DoExit = (IPEdit.Text = "") Or (PortEdit.Text = "")
+            ' An empty IP or a port that is no number makes the click do nothing, with no status message.
+            DoExit = (IPEdit.Text = "") Or Not IsNumeric(PortEdit.Text)
             If DoExit Then
                 Exit Sub
             End If
@@ -127,6 +131,7 @@ Friend Class MainForm
     End Sub
 	
 	Private Sub SetOutputsButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SetOutputsButton.Click
+        If Not IsNumeric(OutEdit.Text) Then Exit Sub
         If (IoNvt.SetOutputs(OutEdit.Text, 2) = 0) Then
             StatusLabel.Text = "Setting outputs..."
         End If

@@ -50,7 +50,8 @@ Friend Class MainForm
     ' Manually add device
 	Private Sub AddManuallyButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles AddManuallyButton.Click
 
-        ' CInt throws if the port text is not a number, and then AddDevice is not called.
+        ' A port that is no number adds nothing.
+        If Not IsNumeric(PortEdit.Text) Then Exit Sub
         PDW.AddDevice(IPEdit.Text, CInt(PortEdit.Text))
         PrinDeviceList()
 

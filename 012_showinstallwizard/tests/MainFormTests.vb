@@ -63,6 +63,7 @@ Public Class MainFormTests
     Public Sub AddManuallyAddsTheTypedDevice()
         AddManually("10.0.0.7", "8080")
         AddManually("10.0.0.8", "81")
+        AddManually("10.0.0.9", "x")
         Assert.Equal({" 1: 10.0.0.7 : 8080", " 2: 10.0.0.8 : 81"}, Items())
     End Sub
 

@@ -7,6 +7,9 @@ namespace ex503_serial_control
 {
     public partial class Form1 : Form
     {
+        // The device index of each list entry
+        private readonly System.Collections.Generic.List<int> deviceIndexes = new System.Collections.Generic.List<int>();
+
         public Form1()
         {
             InitializeComponent();
@@ -33,7 +36,7 @@ namespace ex503_serial_control
 
         private void ModulesListBox_SelectedIndexChanged(object sender, EventArgs e)
         {
-            int index = ModulesListBox.SelectedIndex;
+            int index = ModulesListBox.SelectedIndex < 0 ? -1 : deviceIndexes[ModulesListBox.SelectedIndex];
 
             // The IP, Port, flag, type and firmware properties are read only after GetDevice
             // succeeds for this index, and are taken as belonging to that device. On -1 the fields
@@ -78,12 +81,15 @@ namespace ex503_serial_control
 
         private void UdpSetup_OnSearch()
         {
-            // ModulesListBox_SelectedIndexChanged passes the list row straight to GetDevice, so
-            // row n matches device n only while every GetDevice call here succeeds.
+            // ModulesListBox_SelectedIndexChanged takes the device index of a row from deviceIndexes.
+            deviceIndexes.Clear();
             for (int i = 0; i <= UdpSetup.GetCount() - 1; i++)
             {
                 if (UdpSetup.GetDevice(i) != -1)
-                ModulesListBox.Items.Add(UdpSetup.MAC);
+                {
+                    ModulesListBox.Items.Add(UdpSetup.MAC);
+                    deviceIndexes.Add(i);
+                }
             }
 
             SearchButton.Enabled = true;
@@ -114,10 +120,11 @@ namespace ex503_serial_control
             // phase shown as "Close", sends this click to NVT.Close().
             if (NVT.GetStatus() == IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED)
             {
-                // A blank IP or port does nothing and shows no message.
-                if ((IPEdit.Text == "") || (PortEdit.Text == "")) return;
+                // A blank IP or a port that is no number does nothing and shows no message.
+                int port;
+                if ((IPEdit.Text == "") || !int.TryParse(PortEdit.Text, out port)) return;
                 NVT.IP = IPEdit.Text;
-                NVT.Port = int.Parse(PortEdit.Text);
+                NVT.Port = port;
                 // The library takes the NVT and TEA options as integers, 1 for on and 0 for off.
                 if (NVTCheckBox.Checked == true) NVT.Nvt = 1;
                 else NVT.Nvt = 0;

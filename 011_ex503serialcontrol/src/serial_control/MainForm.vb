@@ -6,6 +6,8 @@ Friend Class MainForm
 
   Private WithEvents UdpSetup As UdpsAx.Udps
   Private WithEvents IoNvt As IoNvtAx.IoNvt
+  ' The device index of each list entry
+  Private DeviceIndexes As New List(Of Short)
 
   Private Sub MainForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
     ' Assigning the WithEvents fields here is what connects the Handles clauses to these objects.
@@ -24,9 +26,8 @@ Friend Class MainForm
 
   Private Sub ModulesListBox_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ModulesListBox.SelectedIndexChanged
     Dim LId As Short
-    LId = CShort(ModulesListBox.SelectedIndex)
-    ' The list index is passed straight to GetDevice as the device index, so OnSearch must add
-    ' entries in GetDevice order. GetDevice returns -1 when it cannot select the device.
+    LId = If(ModulesListBox.SelectedIndex < 0, -1, DeviceIndexes(ModulesListBox.SelectedIndex))
+    ' GetDevice returns -1 when it cannot select the device.
     If ((LId >= 0) And (UdpSetup.GetDevice(LId) <> -1)) Then
       ' After a successful GetDevice, the UdpSetup properties describe the selected device.
       IPEdit.Text = UdpSetup.IP
@@ -57,9 +58,11 @@ Friend Class MainForm
 
   Private Sub UdpSetup_OnSearch() Handles UdpSetup.OnSearch
     Dim i As Short
+    DeviceIndexes.Clear()
     For i = 0 To UdpSetup.GetCount - 1
       If (UdpSetup.GetDevice(i) <> -1) Then
         ModulesListBox.Items.Add(UdpSetup.MAC)
+        DeviceIndexes.Add(i)
       End If
     Next i
 
@@ -85,9 +88,8 @@ Friend Class MainForm
     ' The button toggles on the library's status. Any state other than closed, including a connect
     ' still in progress (button reads "Close"), makes the click call Close.
     If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED) Then
-      ' An empty IP or port silently cancels the connect. A port that is not numeric makes CInt
-      ' throw.
-      If ((IPEdit.Text = "") Or (PortEdit.Text = "")) Then Exit Sub
+      ' An empty IP or a port that is no number silently cancels the connect.
+      If ((IPEdit.Text = "") Or Not IsNumeric(PortEdit.Text)) Then Exit Sub
       IoNvt.IP = IPEdit.Text
       IoNvt.Port = CInt(PortEdit.Text)
       If (NVTCheckBox.CheckState <> 0) Then IoNvt.Nvt = 1 Else IoNvt.Nvt = 0

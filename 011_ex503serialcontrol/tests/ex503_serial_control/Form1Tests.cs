@@ -135,6 +135,15 @@ public class Form1Tests : IDisposable
     }
 
     [Fact]
+    public void ConnectWithAPortThatIsNoNumberDoesNothing()
+    {
+        SearchAndPick();
+        Get<TextBox>("PortEdit").Text = "99999999999";
+        Get<Button>("ConDisconButton").PerformClick();
+        Assert.Equal("Connect", Get<Button>("ConDisconButton").Text);
+    }
+
+    [Fact]
     public void DisconnectCloses()
     {
         Connect();

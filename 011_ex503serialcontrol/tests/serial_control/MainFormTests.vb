@@ -89,6 +89,14 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub ConnectWithAPortThatIsNoNumberDoesNothing()
+        SearchAndPick()
+        Form.PortEdit.Text = "x"
+        Form.ConDisconButton.PerformClick()
+        Assert.Equal("Connect", Form.ConDisconButton.Text)
+    End Sub
+
+    <Fact>
     Public Sub DisconnectCloses()
         Connect()
         Form.ConDisconButton.PerformClick()
