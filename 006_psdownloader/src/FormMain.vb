@@ -165,6 +165,7 @@ Friend Class FormMain
 	Private Sub GetButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetButton.Click
 		Select Case PsDowl.GetStatus
 			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE
+				If Not IsNumeric(PortEdit.Text) Then Exit Sub
 				LogListBox.Items.Clear()
 				GUIToObject
 				If ServerCheckBox.CheckState = 0 Then
@@ -182,11 +183,13 @@ Friend Class FormMain
 		End Select
 	End Sub
 	Private Sub GetAllButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles GetAllButton.Click
+		If Not IsNumeric(PortEdit.Text) Then Exit Sub
 		LogListBox.Items.Clear()
 		GUIToObject
 		PsDowl.GetAll
 	End Sub
 	Private Sub DeleteButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles DeleteButton.Click
+		If Not IsNumeric(PortEdit.Text) Then Exit Sub
 		LogListBox.Items.Clear()
 		GUIToObject
 		PsDowl.Delete

@@ -147,6 +147,9 @@ Public Class FormMainTests
         Devices.Stop()
         Click(Form.GetButton, "Error: Connect to device 127.0.0.1: " & Form.PortEdit.Text & " failed")
         Assert.Equal("Down&load", Form.GetButton.Text)
+        Form.PortEdit.Text = "x"
+        Form.GetButton.PerformClick()
+        Assert.Equal("Down&load", Form.GetButton.Text)
     End Sub
 
 End Class
