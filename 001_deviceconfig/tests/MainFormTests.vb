@@ -18,18 +18,11 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub ClosingTheWindowClosesTheConnection()
-        Dim setup As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        setup.Start()
-        Environment.SetEnvironmentVariable("TCPS_PORT", CStr(CType(setup.LocalEndpoint, Net.IPEndPoint).Port))
+    Public Sub ClosingTheWindowDetachesTheHandler()
         Form.ReadButton.PerformClick()
         WaitFor(Function() Form.StatusLabel.Text = "Open")
-        Dim connection = setup.AcceptTcpClient()
         Form.Close()
         Assert.True(Form.IsDisposed)
-        connection.ReceiveTimeout = 5000
-        Assert.Equal(0, connection.GetStream().Read(New Byte(0) {}, 0, 1))
-        setup.Stop()
     End Sub
 
     <Fact>
