@@ -38,8 +38,8 @@ Friend Class MainForm
             IPEdit.Text = UdpSetup.IP
             PortEdit.Text = UdpSetup.Port
             ' The flag becomes CheckState 0 (Unchecked) or 1 (Checked).
-            NVTCheckBox.CheckState = CType(UdpSetup.NvtEnable, Integer)
-            TEACheckBox.CheckState = CType(UdpSetup.TeaEnable, Integer)
+            NVTCheckBox.CheckState = UdpSetup.NvtEnable
+            TEACheckBox.CheckState = UdpSetup.TeaEnable
             DeviceTypeLabel.Text = UdpSetup.DevType
             FirmwareLabel.Text = UdpSetup.Firmware
 		End If
@@ -83,9 +83,9 @@ Friend Class MainForm
 #Region "NVTControl Related Functions: Events"
 	
 	Private Sub ConDisconButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ConDisconButton.Click
-        ' A status of 0 means no connection, so the click opens one; any other status closes it.
+        ' A closed status means no connection, so the click opens one; any other status closes it.
         ' The button text changes only in IoNvt_OnStatus and IoNvt_OnError.
-        If IoNvt.GetStatus = 0 Then
+        If IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED Then
             ' Check for valid IP address and port number
             If IPEdit.Text = "" Or Not IsNumeric(PortEdit.Text) Then
                 Exit Sub
