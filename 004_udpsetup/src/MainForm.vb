@@ -74,15 +74,15 @@ Friend Class MainForm
     ''' </summary>
     Private Sub UdpSetup_OnSearch() Handles UdpSetup.OnSearch
 
-        Dim find As Short
+        Dim i As Short
 
         DeviceIndexes.Clear()
-        For find = 0 To UdpSetup.GetCount - 1
-            If UdpSetup.GetDevice(find) <> -1 Then
+        For i = 0 To UdpSetup.GetCount - 1
+            If UdpSetup.GetDevice(i) <> -1 Then
                 ModulesListBox.Items.Add(UdpSetup.MAC)
-                DeviceIndexes.Add(find)
+                DeviceIndexes.Add(i)
             End If
-        Next find
+        Next i
 
         SearchButton.Enabled = True
         ApplyButton.Enabled = True
