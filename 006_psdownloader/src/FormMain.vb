@@ -13,7 +13,7 @@ Friend Class FormMain
 	Private Sub FormMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Udps = New UdpsAx.Udps
 		' PsDowl must exist before UpdateGUI, which reads its status.
-		PsDowl = New IOnvtAx.PsDowl
+		PsDowl = New IoNvtAx.PsDowl
 		FileNameEdit.Text = My.Application.Info.DirectoryPath & "\buffer.dat"
 		UpdateGUI()
 	End Sub
@@ -34,8 +34,8 @@ Friend Class FormMain
 		End Select
 		If ServerCheckBox.CheckState <> 0 Then
 			Select Case PsDowl.GetStatus
-				Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE : GetButton.Text = "&Listen"
-				Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN : GetButton.Text = "&Close"
+				Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE : GetButton.Text = "&Listen"
+				Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN : GetButton.Text = "&Close"
 				Case Else : GetButton.Text = "&Disconnect"
 			End Select
 			GetAllButton.Enabled = 0
@@ -108,14 +108,14 @@ Friend Class FormMain
 	End Sub
 	Private Sub Udps_OnSearch() Handles Udps.OnSearch
 		Dim Res As Short
-		Dim Count As Short
+		Dim Index As Short
 		SearchButton.Enabled = 1
 		StatusBar.Text = "Done"
 		' The device fields are filled only when the dialog returns 1 and GetDevice does not
 		' return -1.
-		Res = UdpsModule.ShowUdpsDialog(Udps, Count)
+		Res = UdpsModule.ShowUdpsDialog(Udps, Index)
 		If Res = 1 Then
-			If Udps.GetDevice(Count) <> - 1 Then
+			If Udps.GetDevice(Index) <> - 1 Then
 				IPEdit.Text = Udps.IP
 				PortEdit.Text = Udps.Port
 			End If
@@ -150,11 +150,11 @@ Friend Class FormMain
 			PsDowl.Nvt = 0
 		End If
 		If ModeRadioGroup.Item(2).Checked Then
-			PsDowl.Mode = 2
+			PsDowl.Mode = IoNvtAx.PsDowlModeT.PSDOWL_MODE_AUTO
 		ElseIf ModeRadioGroup.Item(1).Checked Then 
-			PsDowl.Mode = 1
+			PsDowl.Mode = IoNvtAx.PsDowlModeT.PSDOWL_MODE_REPBUF
 		Else
-			PsDowl.Mode = 0
+			PsDowl.Mode = IoNvtAx.PsDowlModeT.PSDOWL_MODE_RAW
 		End If
 	End Sub
 	''' <summary>
@@ -199,7 +199,6 @@ Friend Class FormMain
 		' Both the button being unchecked and the one being checked raise this event; acting only
 		' on the checked one refreshes the form once per change.
 		If eventSender.Checked Then
-			Dim Index As Short = ModeRadioGroup.GetIndex(eventSender)
 			UpdateGUI()
 		End If
 	End Sub
@@ -223,13 +222,13 @@ Friend Class FormMain
 	''' </summary>
 	Private Sub PsDowl_OnStatus(ByVal AIP As String, ByVal APort As Integer, ByVal AStatus As IoNvtAx.PsDowlStatusT) Handles PsDowl.OnStatus
 		Select Case AStatus
-			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_CONNECTING
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_CONNECTING
 				StatusBar.Text = "Connecting..."
 				LogMessage("Connecting to device " & AIP & ":" & Str(APort) & "..")
 				Counter = 0
 				CountLabel.Text = Str(Counter) & " bytes"
 				AutoLabel.Text = "-"
-			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD, IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD_ALL, IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DELETE
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD, IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD_ALL, IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_DELETE
 				StatusBar.Text = "Connected"
 				If PsDowl.Server = 1 Then
 					LogMessage("Client device " & AIP & ":" & Str(APort) & " connected")
@@ -237,13 +236,13 @@ Friend Class FormMain
 					LogMessage("Connection to the device " & AIP & ":" & Str(APort))
 				End If
 				LogMessage("Please, wait...")
-			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_LISTEN
 				StatusBar.Text = "Listen"
 				LogMessage("Listening on port " & Str(APort) & " successfully")
 				Counter = 0
 				CountLabel.Text = Str(Counter) & " bytes"
 				AutoLabel.Text = "-"
-			Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE
+			Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_CLOSE
 				StatusBar.Text = "Close"
 				LogMessage("Close server listening on port " & Str(APort))
 		End Select
@@ -296,11 +295,11 @@ Friend Class FormMain
         ' Success is logged only when AReady is 1. Other disconnects log just the address.
         If AReady = 1 Then
             Select Case AStatus
-                Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD
+                Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD
                     LogMessage("Download data was sufccessful")
-                Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD_ALL
+                Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_DOWNLOAD_ALL
                     LogMessage("Download all data was sufccessful")
-                Case IOnvtAx.PsDowlStatusT.PSDOWL_STATUS_DELETE
+                Case IoNvtAx.PsDowlStatusT.PSDOWL_STATUS_DELETE
                     LogMessage("Delete buffer was sufccessful")
             End Select
         End If
@@ -310,10 +309,10 @@ Friend Class FormMain
     Private Sub PsDowl_OnError(ByVal ACode As IoNvtAx.PsDowlErrorT, ByVal ASdkCode As Integer, ByVal ASdkDesc As String) Handles PsDowl.OnError
         Select Case ACode
             ' The address comes from PsDowl, set by GUIToObject, since the event carries none.
-            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_CONNECT : LogMessage("Error: Connect to device " & PsDowl.IP & ":" & Str(PsDowl.Port) & " failed")
-            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_LISTEN : LogMessage("Error: Listening on port " & Str(PsDowl.Port) & " failed")
-            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_TEA_AUTH : LogMessage("Error: Authorization failed")
-            Case IOnvtAx.PsDowlErrorT.PSDOWL_ERROR_SDK : LogMessage("Error: " & ASdkDesc)
+            Case IoNvtAx.PsDowlErrorT.PSDOWL_ERROR_CONNECT : LogMessage("Error: Connect to device " & PsDowl.IP & ":" & Str(PsDowl.Port) & " failed")
+            Case IoNvtAx.PsDowlErrorT.PSDOWL_ERROR_LISTEN : LogMessage("Error: Listening on port " & Str(PsDowl.Port) & " failed")
+            Case IoNvtAx.PsDowlErrorT.PSDOWL_ERROR_TEA_AUTH : LogMessage("Error: Authorization failed")
+            Case IoNvtAx.PsDowlErrorT.PSDOWL_ERROR_SDK : LogMessage("Error: " & ASdkDesc)
             Case Else : LogMessage("Error " & Str(ASdkCode) & ": " & ASdkDesc)
         End Select
         UpdateGUI()
