@@ -24,7 +24,7 @@ Friend Class FormEditCalib
 	End Sub
 	
 	Private Sub OKButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OKButton.Click
-		mResult = MsgBoxResult.OK
+		mResult = MsgBoxResult.Ok
         ' Hides the form rather than closing it, so the caller can still read Result afterwards.
         Me.Hide()
 	End Sub

@@ -238,7 +238,7 @@
 		Me.NameLabel.BorderStyle = System.Windows.Forms.BorderStyle.None
 		Me.NameLabel.Name = "NameLabel"
 		Me.CancelButton_Renamed.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-		Me.CancelButton = CType(Me.CancelButton_Renamed, System.Windows.Forms.IButtonControl)
+		Me.CancelButton = Me.CancelButton_Renamed
 		Me.CancelButton_Renamed.Text = "Cancel"
 		Me.CancelButton_Renamed.Size = New System.Drawing.Size(89, 25)
 		Me.CancelButton_Renamed.Location = New System.Drawing.Point(8, 176)
@@ -253,7 +253,7 @@
 		Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
 		Me.OKButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 		Me.OKButton.Text = "OK"
-		Me.AcceptButton = CType(Me.OKButton, System.Windows.Forms.IButtonControl)
+		Me.AcceptButton = Me.OKButton
 		Me.OKButton.Size = New System.Drawing.Size(89, 25)
 		Me.OKButton.Location = New System.Drawing.Point(120, 176)
 		Me.OKButton.TabIndex = 0

@@ -88,7 +88,7 @@ Friend Class FormMain
 			IoXml.Port = CInt(PortEdit.Text)
 			IoXml.Username = UserEdit.Text
 			IoXml.Password = PassEdit.Text
-			If CInt(OldXmlCheckBox.CheckState) Then
+			If OldXmlCheckBox.CheckState Then
 				IoXml.OldVerSupport = 1
 			Else
 				IoXml.OldVerSupport = 0
@@ -115,7 +115,7 @@ Friend Class FormMain
 	
 	Private Sub ReadCheckBox_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ReadCheckBox.CheckStateChanged
 		MainTimer.Interval = CInt(CDbl(IntervalEdit.Text) * 1000)
-		MainTimer.Enabled = CInt(ReadCheckBox.CheckState)
+		MainTimer.Enabled = ReadCheckBox.CheckState
 		IntervalEdit.Enabled = Not ReadCheckBox.Checked
 	End Sub
 	
