@@ -11,7 +11,7 @@ Friend Class MainForm
 		UdpSetup = New UdpsAx.Udps
 		IoNvt = New IoNvtAx.IoNvt
 
-        IoNvt.InCount = 1
+        IoNvt.InCount = IoNvtAx.IoNvtInCountT.IONVT_IN_COUNT_12
 
     End Sub
 	
@@ -81,11 +81,8 @@ Friend Class MainForm
         ' connected, the same button closes, which is why OnStatus relabels it "Close" or
         ' "Disconnect".
         If (IoNvt.GetStatus = IoNvtAx.IoNvtStatusT.IONVT_STATUS_CLOSED) Then
-            Dim DoExit As Boolean
-
             ' An empty IP or a port that is no number makes the click do nothing, with no status message.
-            DoExit = (IPEdit.Text = "") Or Not IsNumeric(PortEdit.Text)
-            If DoExit Then
+            If (IPEdit.Text = "") Or Not IsNumeric(PortEdit.Text) Then
                 Exit Sub
             End If
 
