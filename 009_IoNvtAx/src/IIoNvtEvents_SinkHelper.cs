@@ -54,36 +54,36 @@ namespace IoNvtAx
         #endregion Constructors
 
         #region IIoNvtEvents_SinkHelper Members
-        public void OnStatus(string a, int b, IoNvtStatusEventT c)
+        public void OnStatus(string AIP, int APort, IoNvtStatusEventT AStatus)
         {
             // Without this null check, an event with no handler would throw back into the native
             // caller.
             if (m_OnStatusDelegate != null)
-                m_OnStatusDelegate(a, b, c);
+                m_OnStatusDelegate(AIP, APort, AStatus);
         }
 
-        public void OnError(IoNvtErrorT a)
+        public void OnError(IoNvtErrorT ACode)
         {
             if (m_OnErrorDelegate != null)
-                m_OnErrorDelegate(a);
+                m_OnErrorDelegate(ACode);
         }
 
-        public void OnBinaryEvent(IoNvtBinaryEventT a, int b)
+        public void OnBinaryEvent(IoNvtBinaryEventT AEvent, int AValue)
         {
             if (m_OnBinaryEventDelegate != null)
-                m_OnBinaryEventDelegate(a, b);
+                m_OnBinaryEventDelegate(AEvent, AValue);
         }
 
-        public void OnReceive(int a)
+        public void OnReceive(int ASize)
         {
             if (m_OnReceiveDelegate != null)
-                m_OnReceiveDelegate(a);
+                m_OnReceiveDelegate(ASize);
         }
 
-        public void OnSerial(IoNvtBaudrateT a, IoNvtDatasizeT b, IoNvtParityT c, IoNvtHandshakeT d, IoNvtStopbitsT e, int f)
+        public void OnSerial(IoNvtBaudrateT ABaudrate, IoNvtDatasizeT ADatasize, IoNvtParityT AParity, IoNvtHandshakeT AHandshake, IoNvtStopbitsT AStopbits, int ASet)
         {
             if (m_OnSerialDelegate != null)
-                m_OnSerialDelegate(a, b, c, d, e, f);
+                m_OnSerialDelegate(ABaudrate, ADatasize, AParity, AHandshake, AStopbits, ASet);
         }
 
         #endregion IIoNvtEvents_SinkHelper Members

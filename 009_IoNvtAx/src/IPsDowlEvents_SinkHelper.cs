@@ -50,39 +50,39 @@ namespace IoNvtAx
         #endregion Constructors
 
         #region IPsDowlEvents_SinkHelper Members
-        public void OnStatus(string a, int b, PsDowlStatusT c)
+        public void OnStatus(string AIP, int APort, PsDowlStatusT AStatus)
         {
             // Without this null check, an event with no handler would throw back into the native
             // caller.
             if (m_OnStatusDelegate != null)
-                m_OnStatusDelegate(a, b, c);
+                m_OnStatusDelegate(AIP, APort, AStatus);
         }
 
-        public void OnReceive(int a)
+        public void OnReceive(int ASize)
         {
             if (m_OnReceiveDelegate != null)
-                m_OnReceiveDelegate(a);
+                m_OnReceiveDelegate(ASize);
         }
 
-        public void OnAutoDetect(int a, int b, int c)
+        public void OnAutoDetect(int ARepBuf, int ANvt, int ATea)
         {
             if (m_OnAutoDetectDelegate != null)
-                m_OnAutoDetectDelegate(a, b, c);
+                m_OnAutoDetectDelegate(ARepBuf, ANvt, ATea);
         }
 
         /// <summary>
         /// Takes the same first three arguments as OnStatus, plus one more integer.
         /// </summary>
-        public void OnDisconnect(string a, int b, PsDowlStatusT c, int d)
+        public void OnDisconnect(string AIP, int APort, PsDowlStatusT AStatus, int AReady)
         {
             if (m_OnDisconnectDelegate != null)
-                m_OnDisconnectDelegate(a, b, c, d);
+                m_OnDisconnectDelegate(AIP, APort, AStatus, AReady);
         }
 
-        public void OnError(PsDowlErrorT a, int b, string c)
+        public void OnError(PsDowlErrorT ACode, int ASdkCode, string ASdkDesc)
         {
             if (m_OnErrorDelegate != null)
-                m_OnErrorDelegate(a, b, c);
+                m_OnErrorDelegate(ACode, ASdkCode, ASdkDesc);
         }
 
         #endregion IPsDowlEvents_SinkHelper Members

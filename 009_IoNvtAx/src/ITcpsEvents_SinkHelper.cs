@@ -51,18 +51,18 @@ namespace IoNvtAx
         #endregion Constructors
 
         #region ITcpsEvents_SinkHelper Members
-        public void OnStatus(TcpsStatusEventT a)
+        public void OnStatus(TcpsStatusEventT AStatus)
         {
             // Without this null check, an event with no handler would throw back into the native
             // caller.
             if (m_OnStatusDelegate != null)
-                m_OnStatusDelegate(a);
+                m_OnStatusDelegate(AStatus);
         }
 
-        public void OnError(TcpsErrorT a, int b, string c)
+        public void OnError(TcpsErrorT ACode, int ASdkCode, string ASdkDesc)
         {
             if (m_OnErrorDelegate != null)
-                m_OnErrorDelegate(a, b, c);
+                m_OnErrorDelegate(ACode, ASdkCode, ASdkDesc);
         }
 
         /// <summary>

@@ -33,7 +33,7 @@ namespace IoNvtAx
 			// A failing HRESULT surfaces here as an exception. m_ConnectionPoint then stays null,
 			// so the next add runs Init again.
 			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out cpTemp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) cpTemp;
+			m_ConnectionPoint = cpTemp;
 			// The list is created only together with the connection point, and both are cleared
 			// together, so a non-null m_ConnectionPoint always has a list to add to.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -33,7 +33,7 @@ namespace IoNvtAx
 			// A failing HRESULT is raised as an exception. m_ConnectionPoint then remains null,
 			// and the next add retries Init.
 			m_ConnectionPointContainer.FindConnectionPoint(ref riid, out cpTemp);
-			m_ConnectionPoint = (System.Runtime.InteropServices.ComTypes.IConnectionPoint) cpTemp;
+			m_ConnectionPoint = cpTemp;
 			// The list exists exactly when the connection point does. Both are set here and both
 			// are cleared after the last removal.
 			m_aEventSinkHelpers = new System.Collections.ArrayList();

@@ -119,7 +119,7 @@ namespace IoNvtAx
 		/// The element values, not the names, are what the component reads; 0 selects 8 inputs and
 		/// 1 selects 12.
 		/// </summary>
-		INVT_IN_COUNT_8 = 0,
+		IONVT_IN_COUNT_8 = 0,
 		IONVT_IN_COUNT_12 = 1
 	}
 
