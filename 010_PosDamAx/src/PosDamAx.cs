@@ -27,45 +27,45 @@ namespace PosDamAx
         /// </summary>
         public int m_dwCookie;
 
-        public void OnStatus(PosLogStatusEventT a, PosLogStatusT b)
+        public void OnStatus(PosLogStatusEventT AStatusEvent, PosLogStatusT AStatus)
         {
             // An event with no registered handler is dropped silently instead of throwing, since
             // the sink implements every interface method whether or not the host subscribed.
             if (this.m_OnStatusDelegate != null)
             {
-                this.m_OnStatusDelegate(a, b);
+                this.m_OnStatusDelegate(AStatusEvent, AStatus);
             }
         }
 
-        public void OnRead(int a)
+        public void OnRead(int ASize)
         {
             if (this.m_OnReadDelegate != null)
             {
-                this.m_OnReadDelegate(a);
+                this.m_OnReadDelegate(ASize);
             }
         }
 
-        public void OnDownload(int a, int b)
+        public void OnDownload(int ACsv, int ACount)
         {
             if (this.m_OnDownloadDelegate != null)
             {
-                this.m_OnDownloadDelegate(a, b);
+                this.m_OnDownloadDelegate(ACsv, ACount);
             }
         }
 
-        public void OnDelete(int a)
+        public void OnDelete(int AAll)
         {
             if (this.m_OnDeleteDelegate != null)
             {
-                this.m_OnDeleteDelegate(a);
+                this.m_OnDeleteDelegate(AAll);
             }
         }
 
-        public void OnError(PosLogErrorT a)
+        public void OnError(PosLogErrorT ACode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a);
+                this.m_OnErrorDelegate(ACode);
             }
         }
 
@@ -101,43 +101,43 @@ namespace PosDamAx
         /// </summary>
         public int m_dwCookie;
 
-        public void OnInput(string a, bool b, bool c, int d, string e, int f, string g, string h)
+        public void OnInput(string AName, bool AAlarm, bool AValue, int ASrcIdx, string AIP, int APort, string ADevName, string AMAC)
         {
             if (this.m_OnInputDelegate != null)
             {
-                this.m_OnInputDelegate(a, b, c, d, e, f, g, h);
+                this.m_OnInputDelegate(AName, AAlarm, AValue, ASrcIdx, AIP, APort, ADevName, AMAC);
             }
         }
 
-        public void OnAlarm(bool a, int b, SnmpTrapsAlarmDescT c, int d, string e, string f, int g, string h, string i)
+        public void OnAlarm(bool ANewAlarm, int AId, SnmpTrapsAlarmDescT ADesc, int ASrcIdx, string ACommunity, string AIP, int APort, string ADevName, string AMAC)
         {
             if (this.m_OnAlarmDelegate != null)
             {
-                this.m_OnAlarmDelegate(a, b, c, d, e, f, g, h, i);
+                this.m_OnAlarmDelegate(ANewAlarm, AId, ADesc, ASrcIdx, ACommunity, AIP, APort, ADevName, AMAC);
             }
         }
 
-        public void OnSensor(string a, int b, SnmpTrapsSensStateT c, double d, SnmpTrapsUnitT e, int f, string g, int h, string i, string j)
+        public void OnSensor(string AName, int AId, SnmpTrapsSensStateT AState, double AValue, SnmpTrapsUnitT AUnit, int ASrcIdx, string AIP, int APort, string ADevName, string AMAC)
         {
             if (this.m_OnSensorDelegate != null)
             {
-                this.m_OnSensorDelegate(a, b, c, d, e, f, g, h, i, j);
+                this.m_OnSensorDelegate(AName, AId, AState, AValue, AUnit, ASrcIdx, AIP, APort, ADevName, AMAC);
             }
         }
 
-        public void OnAgent(SnmpTrapsAgentTypeT a, string b, int c, string d, string e)
+        public void OnAgent(SnmpTrapsAgentTypeT AType, string AIP, int APort, string ADevName, string AMAC)
         {
             if (this.m_OnAgentDelegate != null)
             {
-                this.m_OnAgentDelegate(a, b, c, d, e);
+                this.m_OnAgentDelegate(AType, AIP, APort, ADevName, AMAC);
             }
         }
 
-        public void OnStatus(SnmpTrapsStatusT a, SnmpTrapsCodeT b)
+        public void OnStatus(SnmpTrapsStatusT AStatus, SnmpTrapsCodeT ACode)
         {
             if (this.m_OnStatusDelegate != null)
             {
-                this.m_OnStatusDelegate(a, b);
+                this.m_OnStatusDelegate(AStatus, ACode);
             }
         }
 
@@ -167,35 +167,35 @@ namespace PosDamAx
         /// </summary>
         public int m_dwCookie;
 
-        public void OnStatus(IoXmlStatusEventT a, IoXmlStatusT b)
+        public void OnStatus(IoXmlStatusEventT AStatusEvent, IoXmlStatusT AStatus)
         {
             if (this.m_OnStatusDelegate != null)
             {
-                this.m_OnStatusDelegate(a, b);
+                this.m_OnStatusDelegate(AStatusEvent, AStatus);
             }
         }
 
-        public void OnValuesXml(int a)
+        public void OnValuesXml(int ACount)
         {
             if (this.m_OnValuesXmlDelegate != null)
             {
-                this.m_OnValuesXmlDelegate(a);
+                this.m_OnValuesXmlDelegate(ACount);
             }
         }
 
-        public void OnSetupXml(IoXmlStatusT a, int b)
+        public void OnSetupXml(IoXmlStatusT AStatus, int ACount)
         {
             if (this.m_OnSetupXmlDelegate != null)
             {
-                this.m_OnSetupXmlDelegate(a, b);
+                this.m_OnSetupXmlDelegate(AStatus, ACount);
             }
         }
 
-        public void OnError(IoXmlErrorT a)
+        public void OnError(IoXmlErrorT ACode)
         {
             if (this.m_OnErrorDelegate != null)
             {
-                this.m_OnErrorDelegate(a);
+                this.m_OnErrorDelegate(ACode);
             }
         }
 
