@@ -160,13 +160,13 @@ Friend Class MainForm
 
   Private Sub IoNvt_OnReceive(ByVal ASize As Integer) Handles IoNvt.OnReceive
     Dim LArray As Object
-    Dim LUBound As Integer
+    Dim LCount As Integer
     LArray = IoNvt.ReadArray(ASize)
     ' The element count is UBound + 1. For example, 5 bytes give UBound 4 and a count of 5, and an
     ' empty array gives UBound -1 and a count of 0, which skips the append.
-    LUBound = UBound(CType(LArray, Array)) + 1
-    If (LUBound > 0) Then
-      Dim LBuffer(LUBound - 1) As Byte
+    LCount = UBound(CType(LArray, Array)) + 1
+    If (LCount > 0) Then
+      Dim LBuffer(LCount - 1) As Byte
       LBuffer = CType(LArray, Byte())
       ' Each received chunk is decoded as UTF-8 on its own and appended to the log.
       DataText.Text = DataText.Text & System.Text.Encoding.UTF8.GetString(LBuffer)

@@ -43,7 +43,7 @@ namespace ex503_serial_control
             // keep whatever they showed before.
             if ((index >= 0) && (UdpSetup.GetDevice(index) != -1))
             {
-                IPEdit.Text = UdpSetup.IP.ToString();
+                IPEdit.Text = UdpSetup.IP;
                 PortEdit.Text = UdpSetup.Port.ToString();
 
                 if (UdpSetup.NvtEnable == 1) NVTCheckBox.Checked = true;
@@ -154,11 +154,11 @@ namespace ex503_serial_control
 
         private void SetSerialButton_Click(object sender, EventArgs e)
         {
-            IoNvtAx.IoNvtSerialT SerialT = new IoNvtAx.IoNvtSerialT();
+            IoNvtAx.IoNvtSerialT Settings = new IoNvtAx.IoNvtSerialT();
             // GUIToStruct sets all five fields. A combo box with no selection (-1) falls back to
             // 9600 baud, 8 data bits, no parity, no handshake and 1 stop bit.
-            GUIToStruct(ref SerialT);
-            NVT.SetSerial(ref SerialT, 2);
+            GUIToStruct(ref Settings);
+            NVT.SetSerial(ref Settings, 2);
             StatusLabel.Text = "Writing settings...";
         }
 
