@@ -22,7 +22,7 @@ Friend Class MainForm
     End Sub
 
     ' Print Device list
-    Private Sub PrinDeviceList()
+    Private Sub PrintDeviceList()
 
         Dim cnt As Integer, idx As Integer
         Dim dev As String
@@ -43,7 +43,7 @@ Friend Class MainForm
     Private Sub ShowButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ShowButton.Click
 
         ' The list is rebuilt only when Show returns a positive value.
-        If PDW.Show() > 0 Then PrinDeviceList()
+        If PDW.Show() > 0 Then PrintDeviceList()
 
     End Sub
 
@@ -53,7 +53,7 @@ Friend Class MainForm
         ' A port that is no number adds nothing.
         If Not IsNumeric(PortEdit.Text) Then Exit Sub
         PDW.AddDevice(IPEdit.Text, CInt(PortEdit.Text))
-        PrinDeviceList()
+        PrintDeviceList()
 
     End Sub
 
@@ -63,15 +63,15 @@ Friend Class MainForm
         ' The list position is used as the device index, so the list must stay unsorted and in
         ' wizard order.
         PDW.RemoveDevice(DeviceList.SelectedIndex)
-        PrinDeviceList()
+        PrintDeviceList()
 
     End Sub
 
-    ' Claer the list
+    ' Clear the list
     Private Sub ClearButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ClearButton.Click
 
         PDW.Clear()
-        PrinDeviceList()
+        PrintDeviceList()
 
     End Sub
 End Class
