@@ -1,4 +1,4 @@
-' The jobs of both I/O control programs (002 with 8 inputs and 8 outputs, 008 with 12 and 4).
+' Both I/O control programs run these tests (002 with 8 inputs and 8 outputs, 008 with 12 and 4).
 Imports DeviceStandIn
 Imports System.Windows.Forms
 Imports Xunit
